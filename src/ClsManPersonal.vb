@@ -301,7 +301,7 @@ Public Class ClsManPersonal
     End Function
 
     Public Function isExistPersonal(idpersonal As Integer) As Boolean
-        Return Clspersonal.get_isPersonal(idpersonal, getConn)
+        Return Clspersonal.isPersonal(idpersonal, getConn)
     End Function
 
 End Class

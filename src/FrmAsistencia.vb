@@ -111,7 +111,7 @@ Public Class FrmAsistencia
                     Slider3.Value = .Gamma
                     ActualizarSliders()
                 End With
-                RelojDvClock.setTimeString = FuncUtiles.get_getTime(Cls.getConn)
+                RelojDvClock.setTimeString = FuncUtiles.getTime(Cls.getConn)
                 RelojDvClock.ClockEnable = True
 
                 ' A zero handle means the driver did not start. Closing here keeps the later WIS_

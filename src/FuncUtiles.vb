@@ -233,7 +233,7 @@ Public Class FuncUtiles
         Return bm
     End Function
     Public Shared Function MdiPrincipal() As Form
-        Return Nothing
+        Return Application.OpenForms.OfType(Of MDIDraveRen).FirstOrDefault
     End Function
     ''' <summary>
     ''' If a form of the same type is already open, that form is focused and ChildForm is disposed.

@@ -75,7 +75,7 @@ Public Class personal
     Public Property cuil As String
     Public Property fecha_nacimiento As Date
     Public Property telefono As String
-    Public Property foto As String
+    Public Property foto As Byte()
     Public Property email As String
     Public Property observaciones As String
     Public Property activo As Boolean
@@ -182,11 +182,11 @@ Public Class personal
             _lstHorariosVariables = value
         End Set
     End Property
-    Default Public Property lstHorariosVariables(desde As Date, hasta As Date) As List(Of horarios_variables)
+    Public Property lstHorariosVariables(desde As Date, hasta As Date) As List(Of horarios_variables)
         Get
-            ' Default indexer, so it can be written as p(desde, hasta). If the cached list has at
-            ' least one entry whose entrada and salida both fall inside the range, it returns all
-            ' such entries from the cache. Otherwise it queries the database for that range.
+            ' If the cached list has at least one entry whose entrada and salida both fall inside
+            ' the range, it returns all such entries from the cache. Otherwise it queries the
+            ' database for that range.
             If lstHorariosVariables.Find(Function(x) x.entrada >= desde AndAlso x.salida <= hasta) IsNot Nothing Then Return lstHorariosVariables.FindAll(Function(x) x.entrada >= desde AndAlso x.salida <= hasta)
             ' This replaces the whole cached list, not just the entries for the range. Afterwards
             ' lstHorariosVariables without arguments returns only the entries loaded here, until
@@ -304,7 +304,7 @@ Public Class personal
         ' empty.
         Me.fecha_nacimiento = CDate("1900-01-01 00:00:00")
         Me.telefono = ""
-        Me.foto = ""
+        Me.foto = Nothing
         Me.email = ""
         Me.observaciones = ""
         ' Assigning Nothing to a Boolean gives False.
