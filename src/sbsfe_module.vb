@@ -11,9 +11,16 @@ Module sbsfe_module
     ''' <summary>
     ''' The Integer result turns negative after about 24.9 days of uptime.
     ''' </summary>
-    Declare Function GetTickCount Lib "kernel32" () As Integer
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
-    Declare Function MessageBeep Lib "user32" (ByVal wType As Integer) As Integer
+    Function GetTickCount() As Integer
+        Return Environment.TickCount
+    End Function
+    Sub Sleep(ByVal dwMilliseconds As Integer)
+        Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
+    Function MessageBeep(ByVal wType As Integer) As Integer
+        Beep()
+        Return 1
+    End Function
     Declare Function GetCursorPos Lib "user32" (ByRef lpPoint As POINTAPI) As Integer
 
     Public Const DIB_RGB_COLORS As Short = 0 '  color table in RGBs
