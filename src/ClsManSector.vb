@@ -20,7 +20,7 @@ Public Class ClsManSector
     Public Function insertSector(desc As String) As Integer
         With New Clssector
             .nombre = desc
-            .Insert(getConn, getTrn)
+            Return .Insert(getConn, getTrn)
         End With
     End Function
 
@@ -28,7 +28,7 @@ Public Class ClsManSector
         With New Clssector
             .id_sector = idsec
             .nombre = desc
-            .Update(getConn, getTrn)
+            Return .Update(getConn, getTrn)
         End With
     End Function
 

@@ -19,7 +19,7 @@ Public Class FrmSector
                 Me.tipopersonalDataGridView1.DataSource = clsM.getSectorByDesc(Me.descripcionToolStripTextBox1.Text)
 
             Else
-                Me.tipopersonalDataGridView1.DataSource = clsM.getSector
+                Me.tipopersonalDataGridView1.DataSource = clsM.getSectorByDesc("")
 
             End If
         Catch ex As Exception

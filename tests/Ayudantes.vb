@@ -86,3 +86,12 @@ Friend Module Bd
         Return prefijo & Guid.NewGuid.ToString("N").Substring(0, 6).ToUpper
     End Function
 End Module
+
+Friend Module Miembros
+    ''' <summary>
+    ''' A Friend control of a form, by its name, where the form's type is known only at run time.
+    ''' </summary>
+    Public Function Miembro(Of T)(objeto As Object, nombre As String) As T
+        Return objeto.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(objeto)
+    End Function
+End Module
