@@ -43,7 +43,7 @@ Public Class DialogPersonal
             ' A filled document box wins over the name box; with both empty, 0 is passed. The
             ' branch is always limited to IdSuc.
             If DniToolStripTextBox.Text.Length > 0 Then
-                PersonalDataGridView.DataSource = Cls.LeerPersonal(DniToolStripTextBox.Text, IdSuc)
+                PersonalDataGridView.DataSource = Cls.LeerPersonal(CInt(DniToolStripTextBox.Text), IdSuc)
             ElseIf NombreToolStripTextBox.Text.Length > 0 Then
                 PersonalDataGridView.DataSource = Cls.LeerPersonal(NombreToolStripTextBox.Text, IdSuc)
             Else
@@ -65,7 +65,9 @@ Public Class DialogPersonal
         Dim row As DataGridViewRow = PersonalDataGridView.CurrentRow
         ' The row cells are read only when a row is selected.
         If PersonalDataGridView.SelectedRows.Count > 0 Then
-            ' The sector's reader model picks the enrolment form; any other model does nothing.
+            ' The reader model of the person's sector picks the enrolment form; any other model
+            ' does nothing.
+            Cls.sector.FillBysector(row.Cells(id_sectorDataGridView.Name).Value, Cls.getConn)
             If Cls.sector.tipo_lector = "FP200" Then
                 Dim rn As New Inscripcion(row.Cells(nyaDataGridView.Name).Value, row.Cells(id_personalDataGridView.Name).Value)
                 If rn.ShowDialog = Windows.Forms.DialogResult.OK Then

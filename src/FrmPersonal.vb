@@ -177,7 +177,7 @@ Public Class FrmPersonal
 
                     'voy a buscar la foto
                     If Not .Item("foto") Is DBNull.Value Then
-                        FotoPictureBox.Image = .Item("foto")
+                        FotoPictureBox.Image = FuncUtiles.Bytes2Image(.Item("foto"))
                     End If
 
 

@@ -12,7 +12,7 @@ Friend Class Dialogos
 
     Private WithEvents reloj As New Timer With {.Interval = 50}
     Private ReadOnly acciones As New Dictionary(Of Type, Action(Of Form))
-    Private ReadOnly atendidas As New HashSet(Of Form)
+    Private ReadOnly atendidas As New Dictionary(Of Form, Date)
     Public ReadOnly Mensajes As New List(Of String)
     Public Respuesta As DialogResult = DialogResult.Yes
 
@@ -26,15 +26,25 @@ Friend Class Dialogos
 
     Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not f.Visible OrElse atendidas.Contains(f) Then Continue For
+            If Not f.Visible Then Continue For
+            If atendidas.ContainsKey(f) Then
+                ' A window its action left open would hold the test forever.
+                If f.Modal AndAlso Now - atendidas(f) > TimeSpan.FromSeconds(5) Then
+                    Mensajes.Add("Sin cerrar: " & f.GetType.Name)
+                    f.Close()
+                End If
+                Continue For
+            End If
             If f.GetType.Name = "MessageBoxForm" Then
-                atendidas.Add(f)
+                atendidas(f) = Now
                 Mensajes.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                 Dim botones = DirectCast(f.GetType.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
                 f.DialogResult = If(botones = MessageBoxButtons.OK, DialogResult.OK, Respuesta)
             ElseIf acciones.ContainsKey(f.GetType) Then
-                atendidas.Add(f)
-                acciones(f.GetType)(f)
+                atendidas(f) = Now
+                ' Run outside this tick, so that the timer answers the windows the action opens.
+                Dim accion = acciones(f.GetType)
+                f.BeginInvoke(Sub() accion(f))
             End If
         Next
     End Sub
@@ -93,5 +103,27 @@ Friend Module Miembros
     ''' </summary>
     Public Function Miembro(Of T)(objeto As Object, nombre As String) As T
         Return objeto.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(objeto)
+    End Function
+End Module
+
+''' <summary>
+''' Rows that a test starts from, each with a name of its own.
+''' </summary>
+Friend Module Datos
+    Public Function Sector(Optional tipoLector As String = "FP200") As Integer
+        Return Bd.Ejecutar("INSERT INTO sector (nombre, tipo_lector) VALUES (?p0, ?p1)", Unico("SECTOR"), tipoLector)
+    End Function
+
+    Public Function Categoria() As Integer
+        Return Bd.Ejecutar("INSERT INTO categoria (descripcion) VALUES (?p0)", Unico("CATEGORIA"))
+    End Function
+
+    Public Function TipoPersonal() As Integer
+        Return Bd.Ejecutar("INSERT INTO tipo_personal (descripcion) VALUES (?p0)", Unico("TIPO"))
+    End Function
+
+    Public Function Persona(idSector As Integer, Optional idCategoria As Integer = 0, Optional idTipo As Integer = 0) As Integer
+        Return Bd.Ejecutar("INSERT INTO personal (nya, sucursal, legajo, dni, id_sector, id_categoria, id_tipo_personal) VALUES (?p0, 1, 1, ?p1, ?p2, ?p3, ?p4)",
+                           Unico("PERSONA "), New Random().Next(10000000, 99999999), idSector, idCategoria, idTipo)
     End Function
 End Module
