@@ -117,7 +117,7 @@ Partial Class DatosPersonales
         Me.RadioFinger8.Size = New System.Drawing.Size(118, 20)
         Me.RadioFinger8.TabIndex = 19
         Me.RadioFinger8.TabStop = True
-        Me.RadioFinger8.Text = "Medio Izquierdo" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        Me.RadioFinger8.Text = "Medio Izquierdo"
         Me.RadioFinger8.UseVisualStyleBackColor = False
         '
         'RadioFinger7

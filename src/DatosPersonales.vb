@@ -18,8 +18,8 @@ Public Class DatosPersonales
                     edo = c.Text.Split(" "c)
                     Finger = edo(0)
                     Hand = edo(1)
-                    ' Only the name's last character is read, so "RadioFinger3" gives 3.
-                    HandNumeric = CInt(c.Name.Substring(c.Name.Length() - 1))
+                    ' The number after "RadioFinger" is read, so "RadioFinger10" gives 10.
+                    HandNumeric = CInt(c.Name.Substring("RadioFinger".Length))
                     Exit For
                 End If
             End If

@@ -56,7 +56,7 @@ Public Class FrmAsistencia
 
     Private Sub Cerrar()
         ' Guardo en el usuario los ajustes de la camara
-        If Cls.sector.tipo_lector = "FP200" Then
+        If ClsI.sector.tipo_lector = "FP200" Then
             With My.Settings
                 ' Users can scroll only up to Maximum - LargeChange + 1, so the saved values stay
                 ' within brightness 0-255, contrast 0-31 and gamma 0-5000.

@@ -127,3 +127,41 @@ Friend Module Datos
                            Unico("PERSONA "), New Random().Next(10000000, 99999999), idSector, idCategoria, idTipo)
     End Function
 End Module
+
+''' <summary>
+''' The finger on the readers' sensor: the content of the file that DRAVEREN_DEDO names.
+''' </summary>
+Friend Module Sensor
+    Private ReadOnly archivo As String = IO.Path.Combine(IO.Path.GetTempPath, "draveren_dedo_test")
+
+    Public Sub Dedo(contenido As String)
+        IO.File.WriteAllText(archivo, contenido)
+        Environment.SetEnvironmentVariable("DRAVEREN_DEDO", archivo)
+    End Sub
+
+    Public Sub Retirar()
+        IO.File.Delete(archivo)
+    End Sub
+
+    ''' <summary>
+    ''' The FP200 template of a finger, as the reader makes it.
+    ''' </summary>
+    Public Function Plantilla(contenido As String) As Byte()
+        Dim buffer(160) As Byte
+        Dedo(contenido)
+        bas.WIS_InitCapture(1)
+        bas.WIS_Capture(1, 0)
+        bas.WIS_CreateTemplate(1, buffer(0))
+        bas.WIS_EndCapture(1)
+        Return buffer
+    End Function
+
+    ''' <summary>
+    ''' An empty working directory, where the FP200 template files are written.
+    ''' </summary>
+    Public Sub DirectorioNuevo()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath, Unico("draveren_"))
+        IO.Directory.CreateDirectory(dir)
+        Environment.CurrentDirectory = dir
+    End Sub
+End Module

@@ -17,6 +17,17 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono's settings provider writes a setting that still holds its default as an empty
+        ''' value, which the next start reads back; assigning each setting its own value first
+        ''' makes Save write the real one.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each propiedad As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(propiedad.Name) = Me(propiedad.Name)
+            Next
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("localhost")>
