@@ -142,10 +142,9 @@ Public Class FrmAsistencia
             gPromptToStopPos = 0
             'determino la ruta entera como Archivo de huellas para el sbsfe.dll
             ClsI.FileName = My.Computer.FileSystem.SpecialDirectories.Temp & Path.DirectorySeparatorChar & CStr(ClsI.sector.id_sector) & ".db"
-            ' A file that already exists is overwritten with the stored bytes. Otherwise
-            ' File.Create makes an empty file, which also truncates an existing file when
-            ' archivo_huella is Nothing.
-            If My.Computer.FileSystem.FileExists(ClsI.FileName) AndAlso Not ClsI.sector.archivo_huella Is Nothing Then
+            ' The stored bytes overwrite any file left in Temp. Otherwise File.Create makes an
+            ' empty file, which also truncates an existing file when archivo_huella is Nothing.
+            If Not ClsI.sector.archivo_huella Is Nothing Then
                 My.Computer.FileSystem.WriteAllBytes(ClsI.FileName, ClsI.sector.archivo_huella, False)
             Else
                 ' en otro caso debo crear el archivo vacio

@@ -16,8 +16,12 @@ Public Module bas
 
     Friend Function DedoEnSensor() As Byte()
         Dim ruta As String = Environment.GetEnvironmentVariable("DRAVEREN_DEDO")
-        If String.IsNullOrEmpty(ruta) OrElse Not File.Exists(ruta) Then Return Nothing
-        Return File.ReadAllBytes(ruta)
+        If String.IsNullOrEmpty(ruta) Then Return Nothing
+        Try
+            Return File.ReadAllBytes(ruta)
+        Catch ex As IOException
+            Return Nothing
+        End Try
     End Function
 
     Friend Function Plantilla(imagen As Byte()) As Byte()

@@ -165,3 +165,30 @@ Friend Module Sensor
         Environment.CurrentDirectory = dir
     End Sub
 End Module
+
+''' <summary>
+''' Puts a finger on the sensor and takes it off again every few tenths of a second, as the
+''' SB1001U enrolment asks between its three captures.
+''' </summary>
+Friend Class DedoIntermitente
+    Implements IDisposable
+
+    Private WithEvents reloj As New Timer With {.Interval = 150}
+    Private ReadOnly contenido As String
+    Private puesto As Boolean
+
+    Public Sub New(contenido As String)
+        Me.contenido = contenido
+        reloj.Start()
+    End Sub
+
+    Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
+        puesto = Not puesto
+        If puesto Then Sensor.Dedo(contenido) Else Sensor.Retirar()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Dispose()
+        Sensor.Retirar()
+    End Sub
+End Class
