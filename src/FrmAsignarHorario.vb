@@ -78,6 +78,7 @@ Public Class FrmAsignarHorario
                 'TRAER VENTANA AL FRENTE
                 Dim frm As New FrmHorarios(id_turno)
                 frm.descripcionTextBox1.Text = nombre
+                frm.txtTolerancia.Text = clsM.getTurnos.Select("id_turno=" & id_turno)(0)("minutos_tolerancia")
                 ' Any type other than FIJO is shown as variable.
                 If tipo = "FIJO" Then
                     frm.fijoRadioButton1.Checked = True

@@ -313,13 +313,16 @@ Partial Public Class FrmHorarios
         Dim estado As Boolean = True
 
         For Each hr As DataRow In clsM.getHorario(idturno).Rows
+            ' Saving an edited shift clears dia_desde1 on all its rows first; the days left unticked
+            ' keep it NULL and are not shown.
+            If hr("dia_desde1") Is DBNull.Value Then Continue For
             idhorario = hr("id_horario")
             dia_desde1 = hr("dia_desde1")
 
             If hr("hora_desde1") IsNot DBNull.Value Then
-                ' The TimeSpan becomes a Date on day one, so ToShortTimeString formats it in the
-                ' current culture. The DateTimePicker parses that text back in the same culture.
-                hora_desde1 = New Date(CType(hr("hora_desde1"), TimeSpan).Ticks).ToShortTimeString
+                ' The TimeSpan becomes a Date on day one, formatted as the pickers show it
+                ' ("hh:mm tt"), so that a DateTimePicker parses that text back.
+                hora_desde1 = New Date(CType(hr("hora_desde1"), TimeSpan).Ticks).ToString("hh:mm tt")
             Else
                 hora_desde1 = Nothing
             End If
@@ -337,7 +340,7 @@ Partial Public Class FrmHorarios
 
 
             If hr("hora_hasta1") IsNot DBNull.Value Then
-                hora_hasta1 = New Date(CType(hr("hora_hasta1"), TimeSpan).Ticks).ToShortTimeString
+                hora_hasta1 = New Date(CType(hr("hora_hasta1"), TimeSpan).Ticks).ToString("hh:mm tt")
             Else
                 hora_hasta1 = Nothing
             End If
@@ -350,7 +353,7 @@ Partial Public Class FrmHorarios
             End If
 
             If hr("hora_desde2") IsNot DBNull.Value Then
-                hora_desde2 = New Date(CType(hr("hora_desde2"), TimeSpan).Ticks).ToShortTimeString
+                hora_desde2 = New Date(CType(hr("hora_desde2"), TimeSpan).Ticks).ToString("hh:mm tt")
             Else
                 hora_desde2 = Nothing
             End If
@@ -362,7 +365,7 @@ Partial Public Class FrmHorarios
             End If
 
             If hr("hora_hasta2") IsNot DBNull.Value Then
-                hora_hasta2 = New Date(CType(hr("hora_hasta2"), TimeSpan).Ticks).ToShortTimeString
+                hora_hasta2 = New Date(CType(hr("hora_hasta2"), TimeSpan).Ticks).ToString("hh:mm tt")
             Else
                 hora_hasta2 = Nothing
             End If
@@ -434,7 +437,7 @@ Partial Public Class FrmHorarios
     End Sub
 
     Private Sub txtTolerancia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtTolerancia.KeyPress
-        FuncUtiles.contDecimal(txtTolerancia, e.KeyChar, True)
+        e.KeyChar = FuncUtiles.contDecimal(txtTolerancia, e.KeyChar, True)
     End Sub
 
     ''' <summary>
@@ -489,7 +492,7 @@ Partial Public Class FrmHorarios
                                 dia1 = DirectCast(Control_hijo, DomainUpDown).Text
                             End If
 
-                            If Control_hijo.Name.Contains("Dia1") Then
+                            If Control_hijo.Name.Contains("Dia2") Then
                                 dia2 = DirectCast(Control_hijo, DomainUpDown).Text
                             End If
 
