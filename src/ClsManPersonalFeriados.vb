@@ -49,8 +49,7 @@ Public Class ClsManPersonalFeriados
 
     ''' <summary>
     ''' Replaces the employee's vacations with the grid rows. All existing rows are deleted first,
-    ''' then a row with an id is updated and a row without one is inserted. Cell names must match
-    ''' the grid's column names.
+    ''' then every row is inserted again. Cell names must match the grid's column names.
     ''' </summary>
     Public Sub AltaVacacion(Grilla As DataGridView, IdPersonal As Integer)
         Dim Vac As New Clsvacaciones
@@ -61,12 +60,7 @@ Public Class ClsManPersonalFeriados
                 .fecha_inicio = CDate(Row.Cells("fecha_inicioDataGridView").Value)
                 .fecha_fin = CDate(Row.Cells("fecha_finDataGridView").Value)
                 .id_personal = IdPersonal
-                If Not Row.Cells("id_vacacionDataGridView").Value Is DBNull.Value Then
-                    .id_vacacion = CInt(Row.Cells("id_vacacionDataGridView").Value)
-                    .Update(getConn, getTrn)
-                Else
-                    .Insert(getConn, getTrn)
-                End If
+                .Insert(getConn, getTrn)
             Next
         End With
     End Sub

@@ -75,7 +75,8 @@ Public Class FrmVacaciones
     End Sub
 
     Private Sub VacacionesDataGridView_SelectionChanged(sender As Object, e As EventArgs) Handles VacacionesDataGridView.SelectionChanged
-        If (Me.VacacionesDataGridView.SelectedRows.Count > 0) Then
+        ' Under Mono, Rows.Add selects the new row before it holds its dates.
+        If (Me.VacacionesDataGridView.SelectedRows.Count > 0) AndAlso VacacionesDataGridView.CurrentRow.Cells.Item(Me.fecha_inicioDataGridView.Name).Value IsNot Nothing Then
             Me.MonthCalendar1.SelectionStart = CType(VacacionesDataGridView.CurrentRow.Cells.Item(Me.fecha_inicioDataGridView.Name).Value, Date)
             Me.MonthCalendar1.SelectionEnd = CType(VacacionesDataGridView.CurrentRow.Cells.Item(Me.fecha_finDataGridView.Name).Value, Date)
         End If
