@@ -22,7 +22,8 @@ Public Class ClsManAdminAsistencias
     , .observaciones = observaciones _
     , .horas_extras = horasExtras _
     , .fechahora_i = fechahora_i _
-    , .fechahora_e = fechahora_e.Value}
+    , .fechahora_e = If(fechahora_e, .fechahora_e) _
+    , .Asistencia = asistencia}
         ' The insert uses the transaction from IniciarTrn, so IniciarTrn must be called first.
         ' Nothing in this class commits it.
         Return h.Insert(getConn, getTrn)
@@ -33,7 +34,7 @@ Public Class ClsManAdminAsistencias
     , .observaciones = observaciones _
     , .horas_extras = horasExtras _
     , .fechahora_i = fechahora_i _
-    , .fechahora_e = fechahora_e.Value}
+    , .fechahora_e = If(fechahora_e, .fechahora_e)}
             .Update(getConn, getTrn)
         End With
     End Sub

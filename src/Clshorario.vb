@@ -297,7 +297,8 @@ Public Class Clshorario
             _Parametro = cmd.Parameters.Add("?fechahora_i", MySqlDbType.DateTime)
             _Parametro.Value = Me.fechahora_i
             _Parametro = cmd.Parameters.Add("?fechahora_e", MySqlDbType.DateTime)
-            _Parametro.Value = Me.fechahora_e
+            ' The 1900-01-01 marker of an exit not set is stored as NULL, an open entry.
+            _Parametro.Value = If(Me.fechahora_e = DateTime.Parse("1900-01-01 00:00:00"), DBNull.Value, CObj(Me.fechahora_e))
             _Parametro = cmd.Parameters.Add("?horas_extras", MySqlDbType.Time, 0)
             _Parametro.Value = Me.horas_extras
             _Parametro = cmd.Parameters.Add("?asistencia", MySqlDbType.Bit)
@@ -344,7 +345,8 @@ Public Class Clshorario
             _Parametro = cmd.Parameters.Add("?fechahora_i", MySqlDbType.DateTime)
             _Parametro.Value = Me.fechahora_i
             _Parametro = cmd.Parameters.Add("?fechahora_e", MySqlDbType.DateTime)
-            _Parametro.Value = Me.fechahora_e
+            ' The 1900-01-01 marker of an exit not set is stored as NULL, an open entry.
+            _Parametro.Value = If(Me.fechahora_e = DateTime.Parse("1900-01-01 00:00:00"), DBNull.Value, CObj(Me.fechahora_e))
             _Parametro = cmd.Parameters.Add("?horas_extras", MySqlDbType.Time, 0)
             _Parametro.Value = Me.horas_extras
             _Parametro = cmd.Parameters.Add("?observaciones", MySqlDbType.Text)

@@ -90,9 +90,9 @@ Public Class FrmAdministrarAsistencia
                 fechaH_e = fechahora_eDateTimePicker2.Value
             End If
             If accion = "insert" Then
-                clsM.insertHorario(personalListBox1.SelectedValue, fechahora_iDateTimePicker1.Value, fechahora_eDateTimePicker2.Value, TimeSpan.Parse(HorasExtraMaskedTextBox.Text), observacionTextBox1.Text, AsistenciaCheckBox1.Checked)
+                clsM.insertHorario(personalListBox1.SelectedValue, fechahora_iDateTimePicker1.Value, fechaH_e, TimeSpan.Parse(HorasExtraMaskedTextBox.Text), observacionTextBox1.Text, AsistenciaCheckBox1.Checked)
             ElseIf accion = "update" Then
-                clsM.UpdateHorario(CType(AsistDataGridView.CurrentRow.Cells(Me.id_horarioDataGridView.Name).Value, Integer), personalListBox1.SelectedValue, fechahora_iDateTimePicker1.Value, fechahora_eDateTimePicker2.Value, TimeSpan.Parse(HorasExtraMaskedTextBox.Text), observacionTextBox1.Text, AsistenciaCheckBox1.Checked)
+                clsM.UpdateHorario(CType(AsistDataGridView.CurrentRow.Cells(Me.id_horarioDataGridView.Name).Value, Integer), personalListBox1.SelectedValue, fechahora_iDateTimePicker1.Value, fechaH_e, TimeSpan.Parse(HorasExtraMaskedTextBox.Text), observacionTextBox1.Text, AsistenciaCheckBox1.Checked)
             End If
             habilitarControles()
             ' The grid is reloaded from storage after saving, so it shows the stored row and not
