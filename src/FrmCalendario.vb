@@ -29,7 +29,7 @@ Public Class FrmCalendario
                 .ValueMember = "nro"
                 .DataSource = FuncUtiles.getMeses()
             End With
-            MesComboBox.SelectedValue = clsM.FechaHoy.Month
+            MesComboBox.SelectedValue = CStr(clsM.FechaHoy.Month)
             AnoComboBox.Text = clsM.FechaHoy.Year
             With SectorComboBox
                 .ValueMember = "id_sector"
@@ -510,6 +510,7 @@ Public Class FrmCalendario
 
             Next
             ListaHorarios = New List(Of Clshorarios_variables)
+            calendar2.Items.Clear()
             Dim dttemp As DataTable = clsM.getPersonalCargado(SectorComboBox.SelectedValue, CategoriaComboBox.SelectedValue, MesComboBox.SelectedValue, AnoComboBox.Text)
             If dttemp.Rows.Count > 0 Then
 

@@ -26,7 +26,7 @@ Public Class FrmItemCalendario
 
     End Sub
 
-    Private Sub entradaDateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub entradaDateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles entradaDateTimePicker1.ValueChanged
 
         If DateTime.Compare(entradaDateTimePicker1.Value, salidaDateTimePicker2.Value) > 0 Then
             salidaDateTimePicker2.Value = entradaDateTimePicker1.Value.AddHours(limite_hora)

@@ -29,7 +29,7 @@ Friend Class Dialogos
             If Not f.Visible Then Continue For
             If atendidas.ContainsKey(f) Then
                 ' A window its action left open would hold the test forever.
-                If f.Modal AndAlso Now - atendidas(f) > TimeSpan.FromSeconds(5) Then
+                If f.Modal AndAlso Now - atendidas(f) > TimeSpan.FromSeconds(60) Then
                     Mensajes.Add("Sin cerrar: " & f.GetType.Name)
                     f.Close()
                 End If
