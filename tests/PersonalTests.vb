@@ -24,7 +24,7 @@ Public Class PersonalTests
             dialogo.AltaPersonalToolStripMenuItem.PerformClick()
         End Using
         Dim fila = Bd.Tabla("SELECT id_personal, legajo, id_sector, foto FROM personal WHERE nya=?p0", nombre).Rows(0)
-        Assert.Equal(CInt(Bd.Escalar("SELECT MAX(legajo) FROM personal WHERE sucursal=3 AND nya<>?p0", nombre)) + 1, CInt(fila("legajo")))
+        Assert.Equal(CInt(Bd.Escalar("SELECT IFNULL(MAX(legajo), 0) FROM personal WHERE sucursal=3 AND nya<>?p0", nombre)) + 1, CInt(fila("legajo")))
         Assert.Equal(idSector, CInt(fila("id_sector")))
         Assert.False(IsDBNull(fila("foto")))
 
