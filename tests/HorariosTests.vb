@@ -113,6 +113,8 @@ Public Class HorariosTests
         Dim f As New FrmAsignarHorario
         f.Show()
         Dim editar = Sub()
+                         ' Picking a value that is already selected loads nobody.
+                         f.categoriaComboBox2.SelectedIndex = -1
                          f.sectorComboBox1.SelectedValue = idSector
                          f.categoriaComboBox2.SelectedValue = idCategoria
                          f.personalDataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = id).Cells(f.SeleccionarColumn1.Name).Value = 1
