@@ -59,7 +59,7 @@ Public Class AdministrarTests
     Public Sub SinDescripcionNoSeGuarda()
         Dim f As New FrmCategoria
         Dim antes = Bd.Escalar("SELECT COUNT(*) FROM categoria")
-        f.Show()
+        Mostrar(f)
         f.agregarToolStripButton1.PerformClick()
         f.guardarToolStripButton5.PerformClick()
         Assert.Equal("Ingrese la descripcion", f.ErrorProvider1.GetError(f.descripcionTextBox1))
@@ -72,7 +72,7 @@ Public Class AdministrarTests
         Dim nombre As String = Unico("GUARDIA")
         Dim id As Integer = Bd.Ejecutar("INSERT INTO sector (nombre) VALUES (?p0)", nombre)
         Dim reporte As New FrmConsulta2Report With {.setSector = 1}
-        reporte.Show()
+        Mostrar(reporte)
         Using d As New Dialogos
             d.Al(Of FrmSelSectores)(Sub(s)
                                         s.descripcionToolStripTextBox1.Text = nombre

@@ -70,7 +70,7 @@ Public Class AsistenciasTests
         Dim idSector, idCategoria As Integer
         Dim id = PersonaConTurno(idSector, idCategoria)
         Dim f As New FrmProcesarAsistencia
-        f.Show()
+        Mostrar(f)
         Dim desde As Date = f.FechaDDateTimePicker.Value.Date
         Dim lunes As Date = Enumerable.Range(0, 7).Select(Function(i) desde.AddDays(i)).First(Function(d) d.DayOfWeek = DayOfWeek.Monday)
         Horario(id, lunes.AddHours(7).AddMinutes(20), lunes.AddHours(17))

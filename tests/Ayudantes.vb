@@ -179,6 +179,7 @@ Friend Class DedoIntermitente
 
     Public Sub New(contenido As String)
         Me.contenido = contenido
+        Sensor.Retirar()
         reloj.Start()
     End Sub
 
@@ -192,3 +193,14 @@ Friend Class DedoIntermitente
         Sensor.Retirar()
     End Sub
 End Class
+
+Friend Module Ventanas
+    ''' <summary>
+    ''' Shows a window and answers the messages its Load shows, as on data a test does not expect.
+    ''' </summary>
+    Public Sub Mostrar(f As Form)
+        Using New Dialogos
+            f.Show()
+        End Using
+    End Sub
+End Module

@@ -19,7 +19,7 @@ Public Class CalendarioTests
             personas = Enumerable.Range(1, cantidad).Select(Function(i) Datos.Persona(idSector, idCategoria)).ToArray
         End If
         Dim f As New FrmCalendario
-        f.Show()
+        Mostrar(f)
         f.SectorComboBox.SelectedValue = idSector
         f.CategoriaComboBox.SelectedValue = idCategoria
         Return f
@@ -141,7 +141,7 @@ Public Class CalendarioTests
     <Fact>
     Public Sub LaSalidaSigueALaEntrada()
         Dim f As New FrmItemCalendario With {.limite_hora = 8}
-        f.Show()
+        Mostrar(f)
         f.salidaDateTimePicker2.Value = #2025-03-03 14:00#
         f.entradaDateTimePicker1.Value = #2025-03-03 20:00#
         Assert.Equal(#2025-03-04 04:00#, f.salidaDateTimePicker2.Value)

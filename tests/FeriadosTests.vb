@@ -12,7 +12,7 @@ Public Class FeriadosTests
     Public Sub GestionarFeriados()
         Dim texto As String = Unico("DIA DEL TRABAJADOR ")
         Dim f As New FrmFeriados
-        f.Show()
+        Mostrar(f)
         Using d As New Dialogos
             f.agregarToolStripButton1.PerformClick()
             f.descripcionTextBox1.Text = texto
@@ -56,7 +56,7 @@ Public Class FeriadosTests
         Dim id = Datos.Persona(idSector), otro = Datos.Persona(idSector)
         Dim feriados = {Feriado(#2020-07-09#), Feriado(#2020-07-10#)}
         Dim f As New FrmAsignarFeriados
-        f.Show()
+        Mostrar(f)
         Dim marcado = Function(idFeriado As Integer) f.feriadosDataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = idFeriado).Cells(f.asignadoColumn1.Name)
         Using d As New Dialogos
             f.SectorComboBox.SelectedValue = idSector
@@ -83,7 +83,7 @@ Public Class FeriadosTests
         Dim idSector = Datos.Sector
         Dim id = Datos.Persona(idSector)
         Dim f As New FrmVacaciones
-        f.Show()
+        Mostrar(f)
         f.SectorComboBox.SelectedValue = idSector
         f.personalListBox.SelectedValue = id
         Dim agregarYGuardar = Sub(desde As Date)

@@ -19,7 +19,7 @@ Public Class Fp200Tests
         Dim idSector = Datos.Sector("FP200")
         Dim id As Integer = Datos.Persona(idSector, Datos.Categoria, Datos.TipoPersonal)
         Dim dialogo As New DialogPersonal(0)
-        dialogo.Show()
+        Mostrar(dialogo)
         dialogo.NombreToolStripTextBox.Text = Bd.Escalar("SELECT nya FROM personal WHERE id_personal=?p0", id)
         dialogo.BuscarToolStripButton.PerformClick()
         dialogo.PersonalDataGridView.Rows(0).Selected = True
@@ -51,7 +51,7 @@ Public Class Fp200Tests
         Dim idSector = Datos.Sector("FP200")
         Dim id = PersonaEnrolada(idSector, "dedo de A")
         Dim f As New FrmAsistencia(idSector)
-        f.Show()
+        Mostrar(f)
         Using d As New Dialogos
             Sensor.Dedo("dedo de A")
             f.EntradaButton.PerformClick()
@@ -107,7 +107,7 @@ Public Class Fp200Tests
         Dim otro = PersonaEnrolada(Datos.Sector("FP200"), "dedo de D")
         DraveRen.My.Settings.IdSector = idSector
         Dim principal As New MDIDraveRen
-        principal.Show()
+        Mostrar(principal)
         principal.GenerarArchivosToolStripMenuItem.PerformClick()
         principal.Close()
         Assert.Equal(Sensor.Plantilla("dedo de C"), IO.File.ReadAllBytes(id & "_1.wfp"))

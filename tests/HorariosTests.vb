@@ -42,7 +42,7 @@ Public Class HorariosTests
     Public Sub CargarGuardarYReabrirUnTurno()
         Dim nombre As String = Unico("M")
         Dim f As New FrmHorarios(0)
-        f.Show()
+        Mostrar(f)
         Using d As New Dialogos
             f.descripcionTextBox1.Text = nombre
             f.ValidateChildren()
@@ -69,7 +69,7 @@ Public Class HorariosTests
     <Fact>
     Public Sub LasHorasCuentanLosTramosQuePasanLaMedianoche()
         Dim f As New FrmHorarios(0)
-        f.Show()
+        Mostrar(f)
         Using d As New Dialogos
             Assert.Equal(12D, Horario(f, "Lunes", "08:00-12:00", "20:00-04:00 Mar"))
             f.variableRadioButton2.Checked = True
@@ -83,7 +83,7 @@ Public Class HorariosTests
     Public Sub SinDescripcionNoSeGuarda()
         Dim antes = Bd.Escalar("SELECT COUNT(*) FROM turnos")
         Dim f As New FrmHorarios(0)
-        f.Show()
+        Mostrar(f)
         f.ValidateChildren()
         f.guardarButton1.PerformClick()
         Assert.Equal("Ingrese la descripcion del turno", f.ErrorProvider1.GetError(f.descripcionTextBox1))
@@ -94,7 +94,7 @@ Public Class HorariosTests
     <Fact>
     Public Sub LaToleranciaSoloTomaNumeros()
         Dim f As New FrmHorarios(0)
-        f.Show()
+        Mostrar(f)
         f.txtTolerancia.Text = ""
         For Each tecla In "1a5"
             Dim e As New KeyPressEventArgs(tecla)
@@ -111,7 +111,7 @@ Public Class HorariosTests
         Dim id = Datos.Persona(idSector, idCategoria)
         Dim turnos = Enumerable.Range(1, 2).Select(Function(i) CInt(Bd.Ejecutar("INSERT INTO turnos (nombre, tipo, minutos_tolerancia) VALUES (?p0, 'FIJO', 15)", Unico("T")))).ToArray
         Dim f As New FrmAsignarHorario
-        f.Show()
+        Mostrar(f)
         Dim editar = Sub()
                          ' Picking a value that is already selected loads nobody.
                          f.categoriaComboBox2.SelectedIndex = -1

@@ -2,7 +2,7 @@ Public Class InicioTests
     <Fact>
     Public Sub ElMenuAbreSuVentanaDentroDelPrincipal()
         Dim principal As New MDIDraveRen
-        principal.Show()
+        Mostrar(principal)
         Using dialogos As New Dialogos
             principal.TipoDePersonalToolStripMenuItem.PerformClick()
             Assert.Empty(dialogos.Mensajes)

@@ -8,7 +8,7 @@ Public Class PersonalTests
         Dim nombre As String = Unico("JUAN PEREZ ")
         Dim dni As Integer = New Random().Next(10000000, 99999999)
         Dim dialogo As New DialogPersonal(0)
-        dialogo.Show()
+        Mostrar(dialogo)
         Using d As New Dialogos
             d.Al(Of FrmPersonal)(Sub(f)
                                      f.NyaTextBox.Text = nombre
@@ -61,7 +61,7 @@ Public Class PersonalTests
     Public Sub SinDocumentoNoSeGuarda()
         Dim antes = Bd.Escalar("SELECT COUNT(*) FROM personal")
         Dim f As New FrmPersonal
-        f.Show()
+        Mostrar(f)
         Using d As New Dialogos
             f.NyaTextBox.Text = Unico("SIN DNI ")
             f.SucursalTextBox.Text = "1"

@@ -24,7 +24,7 @@ Public Class ReportesTests
     ''' </summary>
     Private Shared Function Reporte(entrada As Func(Of MDIDraveRen, ToolStripMenuItem), sector As String, d As Dialogos, Optional hasta As Date = Nothing) As ReportDocument
         Dim principal As New MDIDraveRen
-        principal.Show()
+        Mostrar(principal)
         entrada(principal).PerformClick()
         Dim f = principal.MdiChildren.OfType(Of FrmConsulta2Report).Single
         f.Controls("IdSector1").Text = sector

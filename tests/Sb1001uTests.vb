@@ -18,7 +18,7 @@ Public Class Sb1001uTests
         Dim id = Datos.Persona(idSector, Datos.Categoria, Datos.TipoPersonal)
         Bd.Ejecutar("UPDATE personal SET foto=?p0 WHERE id_personal=?p1", New Byte() {1, 2}, id)
         Dim dialogo As New DialogPersonal(0)
-        dialogo.Show()
+        Mostrar(dialogo)
         dialogo.NombreToolStripTextBox.Text = Bd.Escalar("SELECT nya FROM personal WHERE id_personal=?p0", id)
         dialogo.BuscarToolStripButton.PerformClick()
         dialogo.PersonalDataGridView.Rows(0).Selected = True
@@ -78,7 +78,7 @@ Public Class Sb1001uTests
         IO.File.Delete(IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, idSector & ".db"))
 
         Dim f As New FrmAsistencia(idSector)
-        f.Show()
+        Mostrar(f)
         ' A finger that matches nobody keeps the station waiting; this stops each try after a while.
         Dim parar As New Timer With {.Interval = 3000}
         AddHandler parar.Tick, Sub() gStopped = True
