@@ -16,6 +16,8 @@ Public Class AsistenciasTests
         Using d As New Dialogos
         f.Show()
         f.SectorComboBox.SelectedValue = idSector
+        ' Picking a value that is already selected loads nobody.
+        f.CategoriaComboBox.SelectedIndex = -1
         f.CategoriaComboBox.SelectedValue = idCategoria
         f.personalListBox1.SelectedValue = id
         Assert.Equal("09:00:00", f.AsistDataGridView.Rows(0).Cells(f.horas_trabajadaDataGridView.Name).Value.ToString)

@@ -21,6 +21,8 @@ Public Class CalendarioTests
         Dim f As New FrmCalendario
         Mostrar(f)
         f.SectorComboBox.SelectedValue = idSector
+        ' Picking a value that is already selected loads nobody.
+        f.CategoriaComboBox.SelectedIndex = -1
         f.CategoriaComboBox.SelectedValue = idCategoria
         Return f
     End Function
