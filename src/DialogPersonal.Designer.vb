@@ -165,6 +165,7 @@ Partial Class DialogPersonal
         '
         Me.NombreToolStripTextBox.Name = "NombreToolStripTextBox"
         Me.NombreToolStripTextBox.Size = New System.Drawing.Size(150, 25)
+        Me.NombreToolStripTextBox.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         '
         'ToolStripLabel2
         '
@@ -176,6 +177,7 @@ Partial Class DialogPersonal
         '
         Me.DniToolStripTextBox.Name = "DniToolStripTextBox"
         Me.DniToolStripTextBox.Size = New System.Drawing.Size(100, 25)
+        Me.DniToolStripTextBox.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         '
         'BuscarToolStripButton
         '

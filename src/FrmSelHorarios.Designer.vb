@@ -56,6 +56,7 @@ Partial Class FrmSelHorarios
         '
         Me.descripcionToolStripTextBox1.Name = "descripcionToolStripTextBox1"
         Me.descripcionToolStripTextBox1.Size = New System.Drawing.Size(150, 25)
+        Me.descripcionToolStripTextBox1.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         '
         'buscarToolStripButton1
         '

@@ -54,6 +54,7 @@ Partial Class FrmSelSectores
         '
         Me.descripcionToolStripTextBox1.Name = "descripcionToolStripTextBox1"
         Me.descripcionToolStripTextBox1.Size = New System.Drawing.Size(200, 25)
+        Me.descripcionToolStripTextBox1.TextBox.MinimumSize = New System.Drawing.Size(200, 0)
         '
         'buscarToolStripButton1
         '

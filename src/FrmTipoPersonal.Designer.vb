@@ -77,6 +77,7 @@ Partial Class FrmTipoPersonal
         '
         Me.descripcionToolStripTextBox1.Name = "descripcionToolStripTextBox1"
         Me.descripcionToolStripTextBox1.Size = New System.Drawing.Size(150, 25)
+        Me.descripcionToolStripTextBox1.TextBox.MinimumSize = New System.Drawing.Size(150, 0)
         '
         'buscarToolStripButton1
         '
