@@ -424,7 +424,6 @@ L1:
     End Sub
 
     Private Sub btnCerrar_Click(sender As Object, e As EventArgs) Handles btnCerrar.Click
-        Cerrar()
         Close()
     End Sub
 End Class

@@ -72,9 +72,12 @@ Public Class Fp200Tests
             Assert.Equal(Recursos.TXT_IDENTIF_FALLO, f.lblStatus.Text)
             Assert.Equal(1L, Bd.Escalar("SELECT COUNT(*) FROM horario WHERE id_personal=?p0", id))
         End Using
-        ' Closing keeps the reader's image settings for the next start.
+        ' Cerrar keeps the reader's image settings for the next start.
         f.Slider1.Value = f.Slider1.Value + 1
-        f.Close()
+        Using d As New Dialogos
+            f.btnCerrar.PerformClick()
+            Assert.Empty(d.Mensajes)
+        End Using
         DraveRen.My.Settings.Reload()
         Assert.Equal(f.Slider1.Value, DraveRen.My.Settings.Brillo)
         Assert.Equal("localhost", DraveRen.My.Settings.DbDomain)
