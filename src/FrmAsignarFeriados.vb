@@ -41,7 +41,7 @@ Public Class FrmAsignarFeriados
             For Each dr As DataRow In clsM.getFeriadosAsignadosByPersonal(CInt(personalListBox1.SelectedValue)).Rows
                 For Each drG As DataGridViewRow In feriadosDataGridView1.Rows
                     If dr.Item("id_feriado") = drG.Cells(idferiadoColumn1.Name).Value Then
-                        drG.Cells(asignadoColumn1.Name).Value = 1
+                        drG.Cells(asignadoColumn1.Name).Value = True
                         Exit For
                     End If
                 Next
@@ -58,7 +58,7 @@ Public Class FrmAsignarFeriados
         If todosCheckBox1.Checked Then
             For Each dr As DataGridViewRow In feriadosDataGridView1.Rows
 
-                dr.Cells(asignadoColumn1.Name).Value = 1
+                dr.Cells(asignadoColumn1.Name).Value = True
             Next
         Else
             personalListBox1_SelectedIndexChanged(sender, e)
@@ -76,7 +76,7 @@ Public Class FrmAsignarFeriados
                 ' rollback keeps the previous assignments.
                 clsM.deleteFeriadosAsignados(vidPersonal)
                 For Each dr As DataGridViewRow In feriadosDataGridView1.Rows
-                    If dr.Cells(asignadoColumn1.Name).Value = 1 Then
+                    If CBool(dr.Cells(asignadoColumn1.Name).Value) Then
                         clsM.insertPersonalFeriados(vidPersonal, CInt(dr.Cells(idferiadoColumn1.Name).Value))
                     End If
 

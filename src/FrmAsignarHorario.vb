@@ -92,7 +92,7 @@ Public Class FrmAsignarHorario
 
     Private Sub limpiarFormulario()
         For Each row As DataGridViewRow In personalDataGridView1.Rows
-            ' Setting 0 raises CellValueChanged again, but no row holds 1, so nothing gets
+            ' Setting 0 raises CellValueChanged again, but no row is ticked, so nothing gets
             ' selected.
             personalDataGridView1.Rows(row.Index).Cells(SeleccionarColumn1.Name).Value = 0
         Next
@@ -109,7 +109,7 @@ Public Class FrmAsignarHorario
         For Each row As DataGridViewRow In personalDataGridView1.Rows
             ' Once a row is ticked, the staff grid is disabled, so only one employee is edited
             ' until limpiarFormulario enables it again.
-            If e.ColumnIndex = SeleccionarColumn1.Index And CShort(personalDataGridView1.Rows.Item(row.Index).Cells(SeleccionarColumn1.Name).Value) = 1 Then
+            If e.ColumnIndex = SeleccionarColumn1.Index And CBool(personalDataGridView1.Rows.Item(row.Index).Cells(SeleccionarColumn1.Name).Value) Then
                 idpersonal = personalDataGridView1.Rows.Item(e.RowIndex).Cells(idpersonalColumn1.Name).Value
                 personalDataGridView1.Enabled = False
                 personalDataGridView1.ForeColor = Color.Gray
@@ -138,11 +138,18 @@ Public Class FrmAsignarHorario
         End If
     End Sub
 
+    Private Sub personalDataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles personalDataGridView1.CellContentClick
+        ' Mono's checkbox cell toggles without marking the cell dirty, so the tick is committed here.
+        personalDataGridView1.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
     Private Sub cancelarToolStripButton2_Click(sender As Object, e As EventArgs) Handles cancelarToolStripButton2.Click
         limpiarFormulario()
     End Sub
 
     Private Sub guardarToolStripButton1_Click(sender As Object, e As EventArgs) Handles guardarToolStripButton1.Click
+        ' A toolbar button takes no focus, so the last tick is still being edited in the grid.
+        turnosDataGridView2.EndEdit()
         If Me.ValidateChildren = True Then
             clsM.IniciarTrn()
             Try

@@ -48,6 +48,7 @@ Public Class FeriadosTests
             Assert.Equal("Ingrese una descripcion para el dia feriado.", f.ErrorProvider1.GetError(f.descripcionTextBox1))
         End Using
         f.Close()
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
@@ -62,7 +63,7 @@ Public Class FeriadosTests
             f.SectorComboBox.SelectedValue = idSector
             f.personalListBox1.SelectedValue = id
             For Each fe In feriados
-                marcado(fe).Value = 1
+                marcado(fe).Value = True
             Next
             f.guardarButton3.PerformClick()
             Assert.Equal(Recursos.ALTA_EXITOSA, d.Mensajes.Last)
@@ -72,9 +73,9 @@ Public Class FeriadosTests
         f.personalListBox1.SelectedValue = otro
         Assert.Equal(0, marcado(feriados(0)).Value)
         f.personalListBox1.SelectedValue = id
-        Assert.True(feriados.All(Function(fe) marcado(fe).Value = 1))
+        Assert.True(feriados.All(Function(fe) True.Equals(marcado(fe).FormattedValue)))
         f.todosCheckBox1.Checked = True
-        Assert.True(f.feriadosDataGridView1.Rows.Cast(Of DataGridViewRow).All(Function(r) r.Cells(f.asignadoColumn1.Name).Value = 1))
+        Assert.True(f.feriadosDataGridView1.Rows.Cast(Of DataGridViewRow).All(Function(r) True.Equals(r.Cells(f.asignadoColumn1.Name).FormattedValue)))
         f.Close()
     End Sub
 

@@ -89,6 +89,7 @@ Public Class HorariosTests
         Assert.Equal("Ingrese la descripcion del turno", f.ErrorProvider1.GetError(f.descripcionTextBox1))
         Assert.Equal(antes, Bd.Escalar("SELECT COUNT(*) FROM turnos"))
         f.Close()
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
@@ -105,6 +106,14 @@ Public Class HorariosTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' Ticks a checkbox cell as a mouse click does: the cell becomes current and its content is clicked.
+    ''' </summary>
+    Private Shared Sub Marcar(celda As DataGridViewCell)
+        celda.DataGridView.CurrentCell = celda
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(celda.DataGridView, {New DataGridViewCellEventArgs(celda.ColumnIndex, celda.RowIndex)})
+    End Sub
+
     <Fact>
     Public Sub AsignarDosTurnosAUnaPersona()
         Dim idSector = Datos.Sector, idCategoria = Datos.Categoria
@@ -117,13 +126,13 @@ Public Class HorariosTests
                          f.categoriaComboBox2.SelectedIndex = -1
                          f.sectorComboBox1.SelectedValue = idSector
                          f.categoriaComboBox2.SelectedValue = idCategoria
-                         f.personalDataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = id).Cells(f.SeleccionarColumn1.Name).Value = 1
+                         Marcar(f.personalDataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = id).Cells(f.SeleccionarColumn1.Name))
                      End Sub
         Dim filaDe = Function(idTurno As Integer) f.turnosDataGridView2.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = idTurno)
         Using d As New Dialogos
             editar()
             For Each t In turnos
-                filaDe(t).Cells(f.asignarColumn1.Name).Value = True
+                Marcar(filaDe(t).Cells(f.asignarColumn1.Name))
             Next
             f.guardarToolStripButton1.PerformClick()
             Assert.Equal({Recursos.ALTA_EXITOSA}, d.Mensajes)
