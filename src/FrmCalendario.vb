@@ -654,6 +654,12 @@ Public Class FrmCalendario
         HorasInicioListBox.Items.Add(HoraInicioDateTimePicker.Value.TimeOfDay.ToString)
     End Sub
 
+    Private Sub FrmCalendario_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' AutoValidate EnableAllowFocusChange lets a form close with a field that fails validation;
+        ' Mono refuses the close instead.
+        e.Cancel = False
+    End Sub
+
     Private Sub HorasInicioListBox_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles HorasInicioListBox.Validating
         ' Blocks ValidateChildren, and so generation, while no start hour has been entered.
         If HorasInicioListBox.Items.Count = 0 Then

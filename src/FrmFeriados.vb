@@ -109,6 +109,12 @@ Public Class FrmFeriados
         Panel2.Enabled = False
     End Sub
 
+    Private Sub FrmFeriados_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' AutoValidate EnableAllowFocusChange lets a form close with a field that fails validation;
+        ' Mono refuses the close instead.
+        e.Cancel = False
+    End Sub
+
     Private Sub descripcionTextBox1_Validating(sender As Object, e As CancelEventArgs) Handles descripcionTextBox1.Validating
         If descripcionTextBox1.Text.Length = 0 Then
             ErrorProvider1.SetError(descripcionTextBox1, "Ingrese una descripcion para el dia feriado.")

@@ -73,6 +73,12 @@ Partial Public Class FrmHorarios
 
     End Sub
 
+    Private Sub FrmHorarios_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' AutoValidate EnableAllowFocusChange lets a form close with a field that fails validation;
+        ' Mono refuses the close instead.
+        e.Cancel = False
+    End Sub
+
     Private Sub descripcionTextBox1_Validating(sender As Object, e As CancelEventArgs) Handles descripcionTextBox1.Validating
         ' Only an empty string is rejected. A description of only spaces passes.
         If descripcionTextBox1.Text.Length = 0 Then

@@ -107,6 +107,15 @@ Public Class CalendarioTests
     End Sub
 
     <Fact>
+    Public Sub SinHoraDeInicioNoGeneraYSeCierra()
+        Dim f = Abrir()
+        f.GenerarButton.PerformClick()
+        Assert.Empty(Calendario(f).Items)
+        f.Close()
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub QuienEstaDeFrancoNoTrabajaHastaCumplirlos()
         Dim f = Abrir()
         HorasDeInicio(f, "06:00", "14:00")
