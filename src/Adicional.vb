@@ -79,7 +79,7 @@ Public Class adicional
                     strAdicionales = strAdicionales.Replace(nombreAdicional & "=" & adicionalPrevio, nombreAdicional & "=" & String.Join("|", valores))
                 End If
             Else 'Eliminar
-                strAdicionales = strAdicionales.Replace(nombreAdicional & "=" & adicionalPrevio, "").Replace(",,", ",")
+                strAdicionales = strAdicionales.Replace(nombreAdicional & "=" & If(nombreAdicional.Contains("<dec>"), adicionalPrevio.ToString.Replace(DecSep, "."), adicionalPrevio.ToString), "").Replace(",,", ",").Trim(","c)
             End If
         Else
             If String.Join("", valores).Trim.Length > 0 Then
@@ -108,7 +108,7 @@ Public Class adicional
         Return lst
     End Function
     Public Function getAdicionales(ByVal nombreAdicional As String) As List(Of String)
-        Dim separador As Char
+        Dim separador As Char = "|"c
         Return getAdicional(nombreAdicional).Split(separador).ToList
     End Function
 End Class
