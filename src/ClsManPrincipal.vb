@@ -56,12 +56,12 @@ Public Class ClsManPrincipal
             Try
                 Return ClsVariablesSesion.Instancia.getConn
             Catch ex As Exception
-                ' Whatever the answer, Nothing is returned afterwards, and callers then fail when
-                ' they use the connection.
+                ' Whatever the answer, the error is raised again afterwards so that callers
+                ' do not go on without a connection.
                 If MessageBox.Show("Ocurrio un error al tratar de conectarse a la base de datos" & vbCr & _
                        "¿Desea volver a la configuracion inicial?", "Configuracion", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 End If
-                Return Nothing
+                Throw
             End Try
         End Get
     End Property
