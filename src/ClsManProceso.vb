@@ -48,6 +48,7 @@ Public Class ClsManProceso
                 DataAdapter.Fill(Dt)
                 If Progress IsNot Nothing Then
                     ' One progress step per employee-shift row, not per day.
+                    Progress.Value = 0
                     Progress.Maximum = Dt.Rows.Count
                 End If
                 For Each Row As DataRow In Dt.Rows
@@ -59,13 +60,13 @@ Public Class ClsManProceso
 
                     Dim DiaD As Integer
                     Dim DiaH As Integer
-                    DiaD = Me.FechaH.Day
-                    DiaH = Me.FechaD.Day
-                    ' Counts down from FechaH's day to FechaD's day, building each date in
-                    ' FechaD's month and year. Example: the 3rd to the 10th gives days 10 down to
-                    ' 3. If FechaH's day is lower, the loop does nothing.
+                    DiaD = (Me.FechaH.Date - Me.FechaD.Date).Days
+                    DiaH = 0
+                    ' Counts down from FechaH's date to FechaD's date, one day at a time, across
+                    ' month ends. Example: the 3rd to the 10th gives days 10 down to 3. If FechaH
+                    ' is earlier than FechaD, the loop does nothing.
                     For i As Integer = DiaD To DiaH Step -1
-                        Dim FechaProgramada As Date = DateSerial(Me.FechaD.Year, Me.FechaD.Month, i)
+                        Dim FechaProgramada As Date = Me.FechaD.Date.AddDays(i)
                         Dim CmdHorarios As New MySqlCommand
                         With CmdHorarios
                             .Connection = getConn
@@ -268,18 +269,18 @@ SELECT p.id_personal,dia_desde1+1 as dia_desde1,CONVERT(TIME(hora_desde1),CHAR) 
 
     ''' <summary>
     ''' Returns lateness as date-time text on the entry date. A clock-in before the entry gives
-    ''' 00:00:00. Only a nonzero minute part is returned, so 40 seconds yields "00:00:00".
+    ''' 00:00:00. Lateness under one minute is not returned, so 40 seconds yields "00:00:00".
     ''' </summary>
     Private Function getTardanza(Ingreso As Date) As String
         Using Comm As New MySqlCommand
             With Comm
                 .Connection = getConn
-                .CommandText = "SELECT CONVERT(CONCAT(date(?ingreso),' ',if(fechahora_i<?ingreso,'00:00:00',timediff(?ingreso,fechahora_i))),DATETIME) FROM horario
+                .CommandText = "SELECT CONVERT(CONCAT(date(?ingreso),' ',if(fechahora_i<?ingreso,'00:00:00',timediff(fechahora_i,?ingreso))),DATETIME) FROM horario
  WHERE id_horario=?id_horario"
                 .Parameters.AddWithValue("?id_horario", IdHorario)
                 .Parameters.AddWithValue("?ingreso", Ingreso)
                 Dim dtIn As DateTime = Date.Parse(.ExecuteScalar.ToString)
-                If dtIn.Minute > 0 Then
+                If dtIn.Hour > 0 OrElse dtIn.Minute > 0 Then
                     Return CStr(dtIn)
                 End If
             End With

@@ -97,12 +97,13 @@ Public Class AsistenciasTests
         Dim feriado = Bd.Ejecutar("INSERT INTO feriados (fecha, descripcion) VALUES ('2025-03-05', 'F')")
         Bd.Ejecutar("INSERT INTO feriados_personal VALUES (?p0, ?p1)", id, feriado)
         Bd.Ejecutar("INSERT INTO vacaciones (fecha_inicio, fecha_fin, id_personal) VALUES ('2025-03-06', '2025-03-06', ?p0)", id)
-        Dim proceso As New ClsManProceso With {.FechaD = #2025-03-01#, .FechaH = #2025-03-10#, .IdSector = idSector, .IdCategoria = idCategoria}
+        Dim proceso As New ClsManProceso With {.FechaD = #2025-02-27#, .FechaH = #2025-03-10#, .IdSector = idSector, .IdCategoria = idCategoria}
         proceso.calcularAsistenciasFijos()
-        Dim filas = Bd.Tabla("SELECT DATE_FORMAT(fechahora_i, '%d %H:%i') AS i, horas_extras, asistencia FROM horario WHERE id_personal=?p0 ORDER BY fechahora_i", id).Rows.Cast(Of DataRow).Select(Function(r) r("i") & " " & r("horas_extras").ToString & " " & CBool(r("asistencia"))).ToArray
-        ' Early 40 minutes counts, a late exit of 10 does not; 08:25 is inside the 30-minute window
-        ' and 45 minutes after the exit count; 08:40 is outside, so the 7th also gets its absence.
-        ' The holiday (5th) and the vacation (6th) get none.
-        Assert.Equal({"03 07:20 00:40:00 True", "04 08:25 00:45:00 True", "07 08:00 00:00:00 False", "07 08:40 00:00:00 True", "10 08:00 00:00:00 False"}, filas)
+        Dim filas = Bd.Tabla("SELECT DATE_FORMAT(fechahora_i, '%d %H:%i') AS i, horas_extras, tardanza, asistencia FROM horario WHERE id_personal=?p0 ORDER BY fechahora_i", id).Rows.Cast(Of DataRow).Select(Function(r) r("i") & " " & r("horas_extras").ToString & " " & r("tardanza").ToString & " " & CBool(r("asistencia"))).ToArray
+        ' The range crosses the month end. Early 40 minutes counts, a late exit of 10 does not;
+        ' 08:25 is inside the 30-minute window, 25 minutes late, and 45 minutes after the exit
+        ' count; 08:40 is outside, so the 7th also gets its absence. The holiday (5th) and the
+        ' vacation (6th) get none.
+        Assert.Equal({"27 08:00 00:00:00  False", "28 08:00 00:00:00  False", "03 07:20 00:40:00 00:00:00 True", "04 08:25 00:45:00 00:25:00 True", "07 08:00 00:00:00  False", "07 08:40 00:00:00  True", "10 08:00 00:00:00  False"}, filas)
     End Sub
 End Class
