@@ -103,7 +103,7 @@ Public Class ClsVariablesSesion
         Try
             _trn = getConn.BeginTransaction
         Catch ex As Exception
-            _trn.Rollback()
+            If _trn IsNot Nothing Then _trn.Rollback()
             _trn = getConn.BeginTransaction
         End Try
     End Sub
