@@ -279,7 +279,7 @@ Public Class Clshorario
     Public Function Insert(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Integer
         Dim cmd As New MySqlCommand
         Dim _Parametro As New MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State <> ConnectionState.Open Then _Conexion.Open()
 
         Dim MitransLocal As MySqlTransaction
         ' With no transaction passed, this method opens, commits and rolls back its own. With one
@@ -326,7 +326,7 @@ Public Class Clshorario
     Public Function Update(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
         Dim cmd As New MySqlCommand
         Dim _Parametro As New MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State <> ConnectionState.Open Then _Conexion.Open()
 
         Dim MitransLocal As MySqlTransaction
         If _tran Is Nothing Then MitransLocal = _Conexion.BeginTransaction() Else MitransLocal = _tran
@@ -369,7 +369,7 @@ Public Class Clshorario
     Public Function Delete(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
         Dim cmd As New MySqlCommand
         Dim _Parametro As New MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State <> ConnectionState.Open Then _Conexion.Open()
 
         Dim MitransLocal As MySqlTransaction
         If _tran Is Nothing Then MitransLocal = _Conexion.BeginTransaction() Else MitransLocal = _tran
