@@ -76,12 +76,12 @@ Public Class Clshorario_trabajo
 
     ''' <summary>
     ''' Transaction ownership follows the same rule as the other classes. Without _tran, this method
-    ''' commits or rolls back itself. With _tran, the caller does. Only dia and horas are written.
+    ''' commits or rolls back itself. With _tran, the caller does. id_personal, dia and horas are written.
     ''' </summary>
     Public Function Insert(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Int32
         Dim myCmd As New MySqlCommand
         Dim myParam As New MySqlParameter
-        If (_Conexion Is Nothing) Then _Conexion.Open()
+        If (_Conexion.State = ConnectionState.Closed) Then _Conexion.Open()
 
         Dim Tran As MySqlTransaction
         If (_tran Is Nothing) Then
@@ -94,7 +94,10 @@ Public Class Clshorario_trabajo
         myCmd.Connection = _Conexion
 
         Try
-            myCmd.CommandText = "INSERT INTO horario_trabajo (dia,horas) VALUES (?dia,?horas)"
+            myCmd.CommandText = "INSERT INTO horario_trabajo (id_personal,dia,horas) VALUES (?id_personal,?dia,?horas)"
+            myParam = myCmd.Parameters.Add("?id_personal", MySqlDbType.Int32, 11)
+            myParam.Value = id_personal
+
             ' Bound as an enum, so dia must be one of the column's labels.
             myParam = myCmd.Parameters.Add("?dia", MySqlDbType.Enum)
             myParam.Value = dia
@@ -114,12 +117,12 @@ Public Class Clshorario_trabajo
     End Function
 
     ''' <summary>
-    ''' Matches on id_personal alone, so every row for that person gets the same dia and horas.
+    ''' Matches on id_personal and dia, so only that person's row for that day gets the new horas.
     ''' </summary>
     Public Function Update(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
         Dim myCmd As New MySqlCommand
         Dim myParam As New MySqlParameter
-        If (_Conexion Is Nothing) Then _Conexion.Open()
+        If (_Conexion.State = ConnectionState.Closed) Then _Conexion.Open()
         Dim Tran As MySqlTransaction
         If (_tran Is Nothing) Then
             Tran = _Conexion.BeginTransaction
@@ -132,7 +135,7 @@ Public Class Clshorario_trabajo
         Try
 
             myCmd.CommandText = "UPDATE horario_trabajo SET  dia = ?dia, horas = ?horas  " &
-                                "WHERE  id_personal = ?id_personal "
+                                "WHERE  id_personal = ?id_personal AND dia = ?dia "
 
             myParam = myCmd.Parameters.Add("?id_personal", MySqlDbType.Int32, 11)
             myParam.Value = id_personal
