@@ -139,7 +139,7 @@ Public Class Clshorarios
     Public Function Insert(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Integer
         Dim cmd As New MySqlCommand
         Dim _Parametro As New MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 
         Dim MitransLocal As MySqlTransaction
         ' With no transaction passed, this method owns its own transaction. With one passed,
@@ -198,7 +198,7 @@ Public Class Clshorarios
     Public Function Update(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
         Dim cmd As New MySqlCommand
         Dim _Parametro As New MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 
         Dim MitransLocal As MySqlTransaction
         If _tran Is Nothing Then MitransLocal = _Conexion.BeginTransaction() Else MitransLocal = _tran
