@@ -133,7 +133,7 @@ Public Class Clshorarios_variables
 	Public Function Insert(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Int32
 		Dim myCmd As New MySqlCommand
 		Dim myParam As New MySqlParameter
-		If (_Conexion Is Nothing) Then _Conexion.Open()
+		If (_Conexion.State <> ConnectionState.Open) Then _Conexion.Open()
 
 		Dim Tran As MySqlTransaction
 		If (_tran Is Nothing) Then
@@ -178,7 +178,7 @@ Public Class Clshorarios_variables
 	Public Function Update(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
 		Dim myCmd As New MySqlCommand
 		Dim myParam As New MySqlParameter
-		If (_Conexion Is Nothing) Then _Conexion.Open()
+		If (_Conexion.State <> ConnectionState.Open) Then _Conexion.Open()
 		Dim Tran As MySqlTransaction
 		If (_tran Is Nothing) Then
 			Tran = _Conexion.BeginTransaction
@@ -220,7 +220,7 @@ Public Class Clshorarios_variables
 	Public Function Delete(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
 		Dim myCmd As New MySqlCommand
 		Dim myParam As New MySqlParameter
-		If (_Conexion Is Nothing) Then _Conexion.Open()
+		If (_Conexion.State <> ConnectionState.Open) Then _Conexion.Open()
 		Dim Tran As MySqlTransaction
 		If (_tran Is Nothing) Then
 			Tran = _Conexion.BeginTransaction
@@ -248,13 +248,13 @@ Public Class Clshorarios_variables
 
 
 	''' <summary>
-	''' A zero count from the UPDATE falls through to Insert. Insert gets the caller's _tran, so it
-	''' opens its own transaction when none was passed.
+	''' A zero count from the UPDATE falls through to Insert. Insert runs in the same transaction,
+	''' which this method commits only when none was passed.
 	''' </summary>
 	Public Function UpdateOrInsert(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
 		Dim myCmd As New MySqlCommand
 		Dim myParam As New MySqlParameter
-		If (_Conexion Is Nothing) Then _Conexion.Open()
+		If (_Conexion.State <> ConnectionState.Open) Then _Conexion.Open()
 		Dim Tran As MySqlTransaction
 		If (_tran Is Nothing) Then
 			Tran = _Conexion.BeginTransaction
@@ -277,16 +277,16 @@ Public Class Clshorarios_variables
 			myParam = myCmd.Parameters.Add("?id_personal", MySqlDbType.UInt32, 11)
 			myParam.Value = id_personal
 
-			If (_tran Is Nothing) Then Tran.Commit()
 			Dim reg As Integer = myCmd.ExecuteNonQuery()
 
 			If (reg = 0) Then
-				Insert(_Conexion, _tran)
+				Insert(_Conexion, Tran)
 			ElseIf (reg > 0) Then
 				' Blocks until the user closes the box, so updating many rows prompts once per
 				' row.
 				MessageBox.Show("actualizacion del id_hroario variable: " & id_horario_variable)
 			End If
+			If (_tran Is Nothing) Then Tran.Commit()
 
 		Catch ex As Exception
 			If _tran Is Nothing Then Tran.Rollback()
