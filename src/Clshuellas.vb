@@ -103,7 +103,7 @@ Public Class Clshuellas
     Public Function Insert(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Int32
         Dim myCmd As New MySqlCommand
         Dim myParam As New MySqlParameter
-        If (_Conexion Is Nothing) Then _Conexion.Open()
+        If (_Conexion.State <> ConnectionState.Open) Then _Conexion.Open()
 
         Dim Tran As MySqlTransaction
         If (_tran Is Nothing) Then
@@ -147,7 +147,7 @@ Public Class Clshuellas
     Public Function Update(ByRef _Conexion As MySqlConnection, Optional ByRef _tran As MySqlTransaction = Nothing) As Boolean
         Dim myCmd As New MySqlCommand
         Dim myParam As New MySqlParameter
-        If (_Conexion Is Nothing) Then _Conexion.Open()
+        If (_Conexion.State <> ConnectionState.Open) Then _Conexion.Open()
         Dim Tran As MySqlTransaction
         If (_tran Is Nothing) Then
             Tran = _Conexion.BeginTransaction
