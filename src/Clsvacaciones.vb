@@ -110,7 +110,7 @@ Public Class Clsvacaciones
     Public Function Insert(ByRef _Conexion As MySql.Data.MySqlClient.MySqlConnection, Optional ByRef _tran As MySql.Data.MySqlClient.MySqlTransaction = Nothing) As Integer
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
         Dim prm As New MySql.Data.MySqlClient.MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State <> ConnectionState.Open Then _Conexion.Open()
 
         Dim trMia As MySql.Data.MySqlClient.MySqlTransaction
         ' With no transaction passed, this method owns one: it commits on success and rolls back
@@ -155,7 +155,7 @@ Public Class Clsvacaciones
     Public Function Update(ByRef _Conexion As MySql.Data.MySqlClient.MySqlConnection, Optional ByRef _tran As MySql.Data.MySqlClient.MySqlTransaction = Nothing) As Boolean
         Dim cmd As New MySql.Data.MySqlClient.MySqlCommand
         Dim prm As New MySql.Data.MySqlClient.MySqlParameter
-        If _Conexion Is Nothing Then _Conexion.Open()
+        If _Conexion.State <> ConnectionState.Open Then _Conexion.Open()
         Dim trMia As MySql.Data.MySqlClient.MySqlTransaction
         If (_tran Is Nothing) Then
             trMia = _Conexion.BeginTransaction
