@@ -51,6 +51,7 @@ Public Class DVClock
         ' creamos el bitmap con las medidas que deseemos
         ' si lo modificais cambiar el código de la inicializacion de los valores pues se requiere un estandar para cada medida selecionada.
 
+        Dim imagenAnterior As Bitmap = image
         image = New Bitmap(200, 200)
 
         ' All coordinates below assume this 200x200 bitmap, with the centre at 100,100 and the
@@ -124,6 +125,9 @@ Public Class DVClock
 
         ' Dibujamos las saetas en el objeto final (Picturebox1)
         PictureBox1.Image = image
+        b_letras.Dispose()
+        graficoBuffer.Dispose()
+        If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
         RefreshDraw()
     End Sub
     ' pintamos el la hora actual
@@ -139,13 +143,13 @@ Public Class DVClock
             Return value_h
         End Get
         Set(ByVal this_hora As Single)
-            ' Angle 0 points to 12 o'clock and grows clockwise. Each hour is 30 degrees, turned
-            ' into radians by 0.017453292 (pi/180), and Minutes/120 is added straight to that
-            ' radian value. Example: 3 with Minutes 0 gives 1.5708 rad, so the 50-pixel hand ends
+            ' Angle 0 points to 12 o'clock and grows clockwise. Each hour is 30 degrees and each
+            ' minute adds half a degree, turned into radians by 0.017453292 (pi/180).
+            ' Example: 3 with Minutes 0 gives 1.5708 rad, so the 50-pixel hand ends
             ' at 150,100. Values over 12 wrap, so 15 draws like 3.
             Dim angulo As Single
             'ESTO SE PONE EL FINAL CUANDO SE DIBUJAN LAS SAETAS
-            angulo = this_hora * 30 * 0.017453292 + (Minutes / 120)
+            angulo = (this_hora * 30 + Minutes / 2) * 0.017453292
             Hora_y = -(Math.Cos(angulo) * 50) + 100
             Hora_x = (Math.Sin(angulo) * 50) + 100
             value_h = this_hora
@@ -168,7 +172,7 @@ Public Class DVClock
             Min_y = -(Math.Cos(angulo) * 70) + 100
             Min_x = (Math.Sin(angulo) * 70) + 100
             value_m = this_minutes
-            Draw()
+            Hours = value_h
         End Set
     End Property
     ' Propiedad de segundos.
@@ -217,8 +221,8 @@ Public Class DVClock
             Dim minutos As String = hor(1)
             Dim segundos As String = hor(2)
 
-            ' Hours is assigned before Minutes, so the hour-hand offset is computed from the
-            ' Minutes value held before this call. CType throws InvalidCastException on
+            ' Hours is assigned before Minutes, and the Minutes setter then recomputes the
+            ' hour hand. CType throws InvalidCastException on
             ' non-numeric text. Each assignment redraws, so one string causes four redraws.
             Hours = CType(horas, Single)
             Minutes = CType(minutos, Single)
