@@ -73,11 +73,13 @@ Public Class DialogPersonal
                 If rn.ShowDialog = Windows.Forms.DialogResult.OK Then
                     BuscarToolStripButton_Click(sender, e)
                 End If
+                rn.Dispose()
             ElseIf Cls.sector.tipo_lector = "SB1001U" Then
                 Dim rn As New FrmInscripcionSB1001U(row.Cells(id_personalDataGridView.Name).Value, Cls.sector.id_sector)
                 If rn.ShowDialog = Windows.Forms.DialogResult.OK Then
                     BuscarToolStripButton_Click(sender, e)
                 End If
+                rn.Dispose()
             End If
         End If
         row = Nothing
@@ -86,6 +88,7 @@ Public Class DialogPersonal
     Private Sub AltaPersonalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AltaPersonalToolStripMenuItem.Click
         Dim newFrmPersonal As New FrmPersonal
         newFrmPersonal.ShowDialog()
+        newFrmPersonal.Dispose()
         ' The grid is refreshed however the form was closed, so a cancelled add still reruns the
         ' search.
         BuscarToolStripButton_Click(sender, e)
@@ -96,6 +99,7 @@ Public Class DialogPersonal
             Dim newFrmPersonal As New FrmPersonal
             newFrmPersonal.idPersonal = PersonalDataGridView.CurrentRow.Cells(id_personalDataGridView.Name).Value
             newFrmPersonal.ShowDialog()
+            newFrmPersonal.Dispose()
             BuscarToolStripButton_Click(sender, e)
         End If
     End Sub
