@@ -21,7 +21,9 @@ Public Class FrmAsignarFeriados
             Next
             ' Must run after the grid is filled, because it raises SelectedIndexChanged, which
             ' ticks this employee's holidays.
-            personalListBox1.SelectedIndex = 0
+            If personalListBox1.Items.Count > 0 Then
+                personalListBox1.SelectedIndex = 0
+            End If
             If (Not My.Settings.local) Then
                 SectorComboBox.SelectedValue = My.Settings.IdSector
                 SectorComboBox.Enabled = False
@@ -46,11 +48,13 @@ Public Class FrmAsignarFeriados
                     End If
                 Next
             Next
+            guardarButton3.Enabled = True
             If (todosCheckBox1.CheckState = CheckState.Checked) Then
                 todosCheckBox1_CheckedChanged(sender, e)
             End If
         Catch ex As Exception
-
+            guardarButton3.Enabled = False
+            MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
