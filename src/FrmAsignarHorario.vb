@@ -24,6 +24,7 @@ Public Class FrmAsignarHorario
             ' SelectedValueChanged while the category list is still empty.
             flag = True
             sectorComboBox1.SelectedIndex = 0
+            cargarPersonal(sectorComboBox1.SelectedValue, categoriaComboBox2.SelectedValue)
             cargarHorario()
             ' Outside local mode the sector is fixed to the configured one.
             If My.Settings.local = False Then
@@ -70,7 +71,7 @@ Public Class FrmAsignarHorario
     Private Sub turnosDataGridView2_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles turnosDataGridView2.CellClick
         If turnosDataGridView2.SelectedCells.Count > 0 Then
             ' ------------- VER -----------------
-            If e.ColumnIndex = verColumn1.Index Then
+            If e.ColumnIndex = verColumn1.Index AndAlso e.RowIndex >= 0 Then
                 'OBTENER DATOS
                 Dim id_turno As Integer = turnosDataGridView2.Rows(e.RowIndex).Cells(idturnoColumn1.Name).Value
                 Dim nombre As String = turnosDataGridView2.Rows(e.RowIndex).Cells(HorarioColumn1.Name).Value
@@ -86,6 +87,7 @@ Public Class FrmAsignarHorario
                     frm.variableRadioButton2.Checked = True
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub
