@@ -285,7 +285,7 @@ Partial Class FrmCalendario
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(27, 13)
         Me.Label7.TabIndex = 22
-        Me.Label7.Text = "Mes"
+        Me.Label7.Text = "Año"
         '
         'Label6
         '
