@@ -52,12 +52,22 @@ Public Class FrmCalendario
 
             ' DateSerial with day 0 of the next month gives the last day of this month: month 2 of
             ' 2024 gives 29 Feb, and month 12 rolls over to 31 Dec.
-            calendar2.ViewStart = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue, 1)
-            calendar2.ViewEnd = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue + 1, 0)
+            Try
+                calendar2.ViewStart = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue, 1)
+                calendar2.ViewEnd = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue + 1, 0)
+            Catch ex As Exception
+                ' On the way to a later month, setting ViewStart first puts it briefly after the old
+                ' ViewEnd. The retry sets ViewEnd first to avoid that intermediate range.
+                calendar2.ViewEnd = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue + 1, 0)
+                calendar2.ViewStart = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue, 1)
+            End Try
 
             ' Triggers SelectedIndexChanged, which loads the staff and the saved entries.
             SectorComboBox.SelectedValue = My.Settings.IdSector
 
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
             ' Set last, so that combo events fired while binding during load do not move the
             ' calendar.
             MesComboBox.Tag = 1
@@ -65,12 +75,6 @@ Public Class FrmCalendario
             If My.Settings.local = False Then
                 SectorComboBox.Enabled = False
             End If
-
-        Catch ex As Exception
-            ' On the way to a later month, setting ViewStart first puts it briefly after the old
-            ' ViewEnd. The retry sets ViewEnd first to avoid that intermediate range.
-            calendar2.ViewEnd = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue + 1, 0)
-            calendar2.ViewStart = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue, 1)
         End Try
     End Sub
 
@@ -223,7 +227,7 @@ Public Class FrmCalendario
             dt_personal_ext.TableName = "personal"
             dt_personal_ext.Columns.Add("id")
             dt_personal_ext.Columns.Add("nya")
-            dt_personal_ext.Columns.Add("acum")
+            dt_personal_ext.Columns.Add("acum", GetType(Integer))
 
             For Each r As DataGridViewRow In PersonalDataGridView.Rows
 
@@ -377,7 +381,10 @@ Public Class FrmCalendario
                 .personalComboBox1.SelectedIndex = 0
                 ' When no cell is selected, the new entry starts at the last selected item's
                 ' start.
-                If calendar2.SelectedElementStart Is Nothing Then
+                If calendar2.SelectedElementStart Is Nothing AndAlso itemCalendar Is Nothing Then
+                    .entradaDateTimePicker1.Value = calendar2.ViewStart
+                    .salidaDateTimePicker2.Value = calendar2.ViewStart.AddHours(HorasNumericUpDown.Value)
+                ElseIf calendar2.SelectedElementStart Is Nothing Then
                     .entradaDateTimePicker1.Value = itemCalendar.StartDate
                     .salidaDateTimePicker2.Value = itemCalendar.StartDate.AddHours(HorasNumericUpDown.Value)
                 Else
@@ -457,6 +464,7 @@ Public Class FrmCalendario
                 calendar2.ViewEnd = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue + 1, 0)
                 calendar2.ViewStart = DateSerial(AnoComboBox.Text, MesComboBox.SelectedValue, 1)
             End Try
+            getPersonalCargado()
 
         End If
     End Sub
@@ -533,8 +541,8 @@ Public Class FrmCalendario
     End Sub
 
     Private Sub guardarButton1_Click(sender As Object, e As EventArgs) Handles guardarButton1.Click
-        ' Nothing is saved while the calendar shows no items.
-        If calendar2.Items.Count > 0 Then
+        ' Nothing is saved while the list holds no entries.
+        If ListaHorarios IsNot Nothing AndAlso ListaHorarios.Count > 0 Then
             Try
                 For Each horario As Clshorarios_variables In ListaHorarios
                     ' Id 0 and not "B" is inserted; "M" is updated; "B" with an id is deleted. "B"

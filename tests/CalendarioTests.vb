@@ -70,6 +70,10 @@ Public Class CalendarioTests
             Assert.Equal({Recursos.ALTA_EXITOSA}, d.Mensajes)
         End Using
         Assert.Equal(CLng(generados), Guardados())
+        ' Another month and back: the saved shifts of the month shown are loaded.
+        f.MesComboBox.SelectedValue = CStr(Today.Month Mod 12 + 1)
+        f.MesComboBox.SelectedValue = CStr(Today.Month)
+        Assert.Equal(generados, calendar.Items.Count)
         f.Close()
 
         ' Reopened, the stored shifts show once each; a reload keeps them once.
