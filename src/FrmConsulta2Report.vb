@@ -213,17 +213,19 @@ Public Class FrmConsulta2Report
     Private Sub Button_Click(sender As Object, e As EventArgs)
         ' The "#" pattern matches exactly one digit, so only buttons numbered 1 to 9 respond.
         If CType(sender, Button).Name Like "SelPersonal#" Then
-            Dim d As New DialogPersonal(0)
-            If d.ShowDialog = DialogResult.OK Then
-                Dim NrCtrl As Int16 = CType(sender, Button).Name.Remove(0, 8)
-                CargaControl("DniPersonal", NrCtrl, d.Dni)
-            End If
+            Using d As New DialogPersonal(0)
+                If d.ShowDialog = DialogResult.OK Then
+                    Dim NrCtrl As Int16 = CType(sender, Button).Name.Remove(0, 11)
+                    CargaControl("DniPersonal", NrCtrl, d.Dni)
+                End If
+            End Using
         ElseIf CType(sender, Button).Name Like "SelSector#" Then
-            Dim d As New FrmSelSectores
-            If d.ShowDialog = DialogResult.OK Then
-                Dim NrCtrl As Int16 = CType(sender, Button).Name.Remove(0, 9)
-                CargaControl("IdSector", NrCtrl, d.idsector)
-            End If
+            Using d As New FrmSelSectores
+                If d.ShowDialog = DialogResult.OK Then
+                    Dim NrCtrl As Int16 = CType(sender, Button).Name.Remove(0, 9)
+                    CargaControl("IdSector", NrCtrl, d.idsector)
+                End If
+            End Using
         End If
 
     End Sub
@@ -336,7 +338,7 @@ Public Class FrmConsulta2Report
         Try
             Call SeleccionarFun()
             For Each ctrl As Control In Me.Controls
-                If ctrl.Focus And TypeOf (ctrl) Is TextBox Then
+                If ctrl.Focused And TypeOf (ctrl) Is TextBox Then
                     CType(ctrl, TextBox).SelectAll()
                     Exit For
                 End If
@@ -360,6 +362,19 @@ Public Class FrmConsulta2Report
 
     Private Sub btoCancelar_Click(sender As Object, e As EventArgs) Handles btoCancelar.Click
         Me.Close()
+    End Sub
+
+    Private Sub LiberarReporte()
+        Dim anterior As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
+        If anterior IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            anterior.Close()
+            anterior.Dispose()
+        End If
+    End Sub
+
+    Private Sub FrmConsulta2Report_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        LiberarReporte()
     End Sub
 
     ''' <summary>
@@ -394,8 +409,11 @@ Public Class FrmConsulta2Report
             report.SetDataSource(daass)
             report.SetParameterValue("fecha1", fecha1)
             report.SetParameterValue("fecha2", fecha2)
+            LiberarReporte()
             CrystalReportViewer1.ReportSource = report
         Else
+            report.Close()
+            report.Dispose()
             MessageBox.Show("No se encontraron resultados en el periodo seleccionado", "Atencion", MessageBoxButtons.OK)
         End If
 
@@ -472,8 +490,11 @@ Public Class FrmConsulta2Report
             report.SetDataSource(lst)
             report.SetParameterValue("fecha1", fecha1)
             report.SetParameterValue("fecha2", fecha2)
+            LiberarReporte()
             CrystalReportViewer1.ReportSource = report
         Else
+            report.Close()
+            report.Dispose()
             MessageBox.Show("No se encontraron resultados en el periodo seleccionado", "Atencion", MessageBoxButtons.OK)
         End If
     End Sub

@@ -19,6 +19,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub SetParameterValue(name As String, value As Object)
             Parameters(name) = value
         End Sub
+
+        ' The stand-in holds no engine job or temporary file, so closing releases nothing.
+        Public Sub Close()
+        End Sub
+
+        Public Sub Dispose()
+        End Sub
     End Class
 End Namespace
 
