@@ -38,9 +38,9 @@ Public Class FrmFeriados
         If Me.ValidateChildren And fechaMonthCalendar1.SelectionStart <> Nothing Then
             ' Only month and day come from the calendar, and the year is always taken from
             ' FechaHoy. Picking 25 May of any year stores 25 May of that year.
-            Dim fecha As Date = New Date(clsM.FechaHoy.Year, fechaMonthCalendar1.SelectionStart.Month, fechaMonthCalendar1.SelectionStart.Day)
-            Dim descrip As String = descripcionTextBox1.Text
             Try
+                Dim fecha As Date = New Date(clsM.FechaHoy.Year, fechaMonthCalendar1.SelectionStart.Month, fechaMonthCalendar1.SelectionStart.Day)
+                Dim descrip As String = descripcionTextBox1.Text
                 If accion = "insert" Then
                     clsM.insertFeriado(fecha, descrip)
                 ElseIf accion = "update" Then
