@@ -443,6 +443,7 @@ Friend Class FrmInscripcionSB1001U
             e.Cancel = True
         Else
             SFEStandard1.Close()
+            If gh.IsAllocated Then gh.Free()
         End If
     End Sub
 End Class
