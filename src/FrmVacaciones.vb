@@ -66,8 +66,8 @@ Public Class FrmVacaciones
         Me.clsM.IniciarTrn()
         Try
             Me.clsM.AltaVacacion(VacacionesDataGridView, personalListBox.SelectedValue)
-            Me.PersonalGroupBox.Enabled = True
             Me.clsM.getTrn.Commit()
+            Me.PersonalGroupBox.Enabled = True
         Catch ex As Exception
             Me.clsM.getTrn.Rollback()
             MessageBox.Show(ex.Message)
