@@ -64,7 +64,7 @@ Public Class FuncUtiles
     ''' </summary>
     Public Shared ReadOnly Property NewImage() As Image
         Get
-            Dim Manager As New OpenFileDialog
+            Using Manager As New OpenFileDialog
             Dim Imagen As Image
             Dim ancho As Integer
             Dim alto As Integer
@@ -83,11 +83,13 @@ Public Class FuncUtiles
                         alto = 240
                     End If
                     BitMapNuevo = New Bitmap(Imagen, ancho, alto)
+                    Imagen.Dispose()
                     Return BitMapNuevo
                 Else
                     Return Nothing
                 End If
             End With
+            End Using
         End Get
 
     End Property
@@ -207,7 +209,8 @@ Public Class FuncUtiles
     Public Shared Function Image2Bytes(ByVal img As Image) As Byte()
         'Funcion que convierte una imagen en bytes
         Dim CaminoArch As String = Path.GetTempFileName
-        Dim Flujo As New FileStream(CaminoArch, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+        Try
+        Using Flujo As New FileStream(CaminoArch, FileMode.OpenOrCreate, FileAccess.ReadWrite)
         img.Save(Flujo, Imaging.ImageFormat.Png)
         Flujo.Position = 0
         Dim Fin As Integer = Flujo.Length
@@ -215,6 +218,10 @@ Public Class FuncUtiles
         Flujo.Read(bytImagen, 0, Fin)
         Flujo.Close()
         Return bytImagen
+        End Using
+        Finally
+            File.Delete(CaminoArch)
+        End Try
     End Function
     ''' <summary>
     ''' Returns Nothing for Nothing or for bytes that can't be decoded. The stream stays open
