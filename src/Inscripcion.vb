@@ -4,6 +4,7 @@ Public Class Inscripcion
     Private m_Width As Integer
     Private m_Height As Integer
     Private m_bCancel As Boolean
+    Private m_bCapturando As Boolean
     Private m_hInit As Integer
     Private g_Bright As Byte
     Private g_Contrast As Byte
@@ -74,7 +75,7 @@ Public Class Inscripcion
 
         lrtn = WIS_InitCapture(m_hInit)
 
-        ' FormClosed terminates the driver using the handle saved here, not m_hInit.
+        ' The handle is also kept in the settings.
         My.Settings.Init = m_hInit
         My.Settings.Save()
 
@@ -253,17 +254,20 @@ Finalizar:
     ''' Slider values persist, so the next enrollment starts with the same image settings.
     ''' </summary>
     Private Sub Inscripcion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        With My.Settings
-            .Brillo = Slider1.Value
-            .Contraste = Slider2.Value
-            .Gamma = Slider3.Value
-            .Save()
-        End With
+        If m_hInit <> 0 Then
+            With My.Settings
+                .Brillo = Slider1.Value
+                .Contraste = Slider2.Value
+                .Gamma = Slider3.Value
+                .Save()
+            End With
+        End If
         Try
-            WIS_TerminateDriver(My.Settings.Init)
+            WIS_TerminateDriver(m_hInit)
             ' If Load closed the form before the graphics was created, g_pic_graphics is Nothing
             ' and the exception is caught here.
             g_pic_graphics.ReleaseHdc(g_intptr_hdc)
+            g_pic_graphics.Dispose()
         Catch ex As Exception
 
         End Try
@@ -289,8 +293,14 @@ Finalizar:
     Private Sub Picture1_Click(sender As Object, e As EventArgs) Handles Picture1.Click
         ' Capture starts only while Picture1 shows an image whose physical size hashes like the
         ' placeholder's.
+        If m_bCapturando Then Exit Sub
         If Picture1.Image.PhysicalDimension.GetHashCode = My.Resources.offline_user.PhysicalDimension.GetHashCode Then
-            Iniciar()
+            m_bCapturando = True
+            Try
+                Iniciar()
+            Finally
+                m_bCapturando = False
+            End Try
         End If
     End Sub
 
