@@ -234,7 +234,8 @@ End Property
             With cmd
                 .CommandText = "SELECT " & CAMPOS & " FROM feriados_personal f WHERE id_personal=?id_personal AND id_feriado=?id_feriado"
                 .Connection = _Conexion
-                .Parameters.AddWithValue("id", Id)
+                .Parameters.AddWithValue("?id_personal", Id)
+                .Parameters.AddWithValue("?id_feriado", id_feriado)
                 Dim Da As New MySqlDataAdapter(cmd)
                 Dim Dt As New DataTable
                 Da.Fill(Dt)
@@ -306,7 +307,7 @@ End Property
             cmd.Transaction = tran
             cmd.Connection = _Conexion
             Try
-				cmd.CommandText = "UPDATE feriados_personal SET WHERE id_personal=?id_personal AND id_feriado=?id_feriado"
+				cmd.CommandText = "UPDATE feriados_personal SET id_personal=?id_personal, id_feriado=?id_feriado WHERE id_personal=?id_personal AND id_feriado=?id_feriado"
 
 				NwParametro = cmd.Parameters.Add("?id_personal", MySqlDbType.Int32, 11)
 				NwParametro.Value = id_personal
@@ -341,7 +342,7 @@ End Property
             cmd.Connection = _Conexion
             Try
 				cmd.CommandText = "INSERT INTO feriados_personal (id_personal,id_feriado) VALUES (?id_personal,?id_feriado)" & vbCrLf &
-               " ON DUPLICATE KEY UPDATE"
+               " ON DUPLICATE KEY UPDATE id_feriado=VALUES(id_feriado)"
 
 				NwParametro = cmd.Parameters.Add("?id_personal", MySqlDbType.Int32, 11)
 				NwParametro.Value = id_personal
