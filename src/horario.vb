@@ -223,13 +223,13 @@ WHERE id_personal=?idPersonal
         ' against 08:00 that same day.
         Dim fechaHoraRefIngreso As New DateTime(fechahora_i.Year, fechahora_i.Month, fechahora_i.Day, horaRefIngreso.Hours, horaRefIngreso.Minutes, horaRefIngreso.Seconds)
         ' tardanza is left unchanged when the clock-in is at or before the reference moment.
-        If (fechahora_i > fechaHoraRefIngreso) Then tardanza = fechaHoraRefIngreso.Subtract(fechahora_i)
+        If (fechahora_i > fechaHoraRefIngreso) Then tardanza = fechahora_i.Subtract(fechaHoraRefIngreso)
     End Sub
 
     Public Sub AcumularHorasExtrasHorario(desde As DateTime, hasta As DateTime)
         If (desde < hasta) Then
             If (horas_extras = Nothing) Then horas_extras = Nothing
-            horas_extras += desde.Subtract(hasta)
+            horas_extras += hasta.Subtract(desde)
         End If
     End Sub
 
