@@ -253,7 +253,7 @@ WHERE p.id_personal = ?id_personal AND h.entrada BETWEEN ?desde AND ?hasta
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             ' With no caller transaction this method begins, commits and rolls back its own. With
@@ -298,7 +298,7 @@ WHERE p.id_personal = ?id_personal AND h.entrada BETWEEN ?desde AND ?hasta
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             If _tran Is Nothing Then
@@ -343,7 +343,7 @@ WHERE p.id_personal = ?id_personal AND h.entrada BETWEEN ?desde AND ?hasta
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             If _tran Is Nothing Then
@@ -395,7 +395,7 @@ WHERE p.id_personal = ?id_personal AND h.entrada BETWEEN ?desde AND ?hasta
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             If _tran Is Nothing Then
