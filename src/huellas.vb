@@ -172,7 +172,9 @@ Public Class huellas
                 .CommandText = "SELECT " & CAMPOS &
                     " FROM huellas h WHERE id_personal=?id_personal AND dedo=?dedo AND mano=?mano"
                 .Connection = _Conexion
-                .Parameters.AddWithValue("id", Id)
+                .Parameters.AddWithValue("?id_personal", Id)
+                .Parameters.AddWithValue("?dedo", dedo)
+                .Parameters.AddWithValue("?mano", mano)
                 Dim da As New MySqlDataAdapter(command)
                 Dim dt As New DataTable
                 da.Fill(dt)
@@ -194,7 +196,7 @@ Public Class huellas
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
@@ -239,7 +241,7 @@ Public Class huellas
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
@@ -279,7 +281,7 @@ Public Class huellas
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
@@ -320,7 +322,7 @@ Public Class huellas
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
