@@ -308,7 +308,7 @@ Public Class personal_turnos
                 .Transaction = _Tr
                 .Connection = _Conexion
                 Try
-                    .CommandText = "UPDATE personal_turnos SET WHERE id_personal=?id_personal AND id_turno=?id_turno"
+                    .CommandText = "UPDATE personal_turnos SET id_personal=?id_personal, id_turno=?id_turno WHERE id_personal=?id_personal AND id_turno=?id_turno"
                     _Param = .Parameters.Add("?id_personal", MySql.Data.MySqlClient.MySqlDbType.Int32, 11)
                     _Param.Value = Me.id_personal
 
@@ -344,7 +344,7 @@ Public Class personal_turnos
                 .Connection = _Conexion
                 Try
                     .CommandText = "INSERT INTO personal_turnos (id_personal,id_turno) VALUES (?id_personal,?id_turno)" & vbNewLine
-                    .CommandText &= " ON DUPLICATE KEY UPDATE"
+                    .CommandText &= " ON DUPLICATE KEY UPDATE id_turno=?id_turno"
 
                     _Param = .Parameters.Add("?id_personal", MySql.Data.MySqlClient.MySqlDbType.Int32, 11)
                     _Param.Value = Me.id_personal
