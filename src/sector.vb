@@ -156,7 +156,7 @@ Public Class sector
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
@@ -196,7 +196,7 @@ Public Class sector
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
@@ -237,7 +237,7 @@ Public Class sector
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
@@ -287,7 +287,7 @@ Public Class sector
         Dim Param As New MySqlParameter
         Dim oTrans As MySqlTransaction
         Using Command As New MySqlCommand
-            If _Conexion Is Nothing Then _Conexion.Open()
+            If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
             If _tran Is Nothing Then
                 oTrans = _Conexion.BeginTransaction
             Else
