@@ -145,7 +145,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				' With a caller transaction, this method never commits or rolls back; the caller
 				' owns that. Without one, it commits or rolls back its own transaction.
 				If _tran Is Nothing Then
@@ -179,7 +179,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
@@ -210,7 +210,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
@@ -252,7 +252,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
