@@ -229,7 +229,7 @@ Public Class turnos
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             ' With no caller transaction this method begins, commits and rolls back its own. With
@@ -274,7 +274,7 @@ Public Class turnos
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             If _tran Is Nothing Then
@@ -319,7 +319,7 @@ Public Class turnos
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             If _tran Is Nothing Then
@@ -332,7 +332,7 @@ Public Class turnos
                 .Connection = _Conexion
                 Try
                     .CommandText = "INSERT INTO turnos (id_turno,nombre,tipo,minutos_tolerancia) VALUES (?id_turno,?nombre,?tipo,?minutos_tolerancia)" _
-                    & vbCrLf & " ON DUPLICATE KEY UPDATE nombre=?nombre,tipo=?tipo"
+                    & vbCrLf & " ON DUPLICATE KEY UPDATE nombre=?nombre,tipo=?tipo,minutos_tolerancia=?minutos_tolerancia"
                     Arg = .Parameters.Add("?id_turno", MySqlDbType.UInt32, 10)
                     ' An id of 0 is sent as NULL so MySQL assigns a new auto-increment id. A
                     ' nonzero id that already exists takes the ON DUPLICATE KEY UPDATE branch
@@ -372,7 +372,7 @@ Public Class turnos
         Dim Arg As New MySqlParameter
         Dim Trans As MySqlTransaction
         Using CMD As New MySqlCommand
-            If _Conexion Is Nothing Then
+            If _Conexion.State = ConnectionState.Closed Then
                 _Conexion.Open()
             End If
             If _tran Is Nothing Then
