@@ -199,7 +199,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
@@ -240,7 +240,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
@@ -280,7 +280,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
@@ -330,7 +330,7 @@ End Sub
 			Dim mParam As New MySqlParameter()
 			Dim localTrans As MySqlTransaction
 			Using command As New MySqlCommand()
-				If _Conexion Is Nothing Then _Conexion.Open()
+				If _Conexion.State = ConnectionState.Closed Then _Conexion.Open()
 				If _tran Is Nothing Then
 					localTrans = _Conexion.BeginTransaction()
 				Else
