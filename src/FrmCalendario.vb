@@ -425,6 +425,7 @@ Public Class FrmCalendario
 
             End If
         End With
+        frmitem.Dispose()
         ' Clears first so the edited entry is not drawn twice.
         calendar2.Items.Clear()
         cargarCalendar()

@@ -283,6 +283,7 @@ Partial Public Class FrmHorarios
             accion = "update"
             cargarHorario(idturno)
         End If
+        f.Dispose()
         descripcionTextBox1.Focus()
         descripcionTextBox1.SelectAll()
         flag2 = True

@@ -160,6 +160,7 @@ ReTryCapture:
                         End If
                     End If
                 End With
+                frmDatos.Dispose()
                 ' The loop ends after any accepted grade, even when the hand dialog is cancelled
                 ' or WriteUserData fails.
                 Exit Do
