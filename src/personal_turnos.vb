@@ -238,7 +238,8 @@ Public Class personal_turnos
             With _Command
                 .CommandText = "SELECT " & CAMPOS & " FROM personal_turnos p WHERE id_personal=?id_personal AND id_turno=?id_turno"
                 .Connection = _Conexion
-                .Parameters.AddWithValue("id", Id)
+                .Parameters.AddWithValue("?id_personal", Id)
+                .Parameters.AddWithValue("?id_turno", id_turno)
 
                 Dim _Da As New MySql.Data.MySqlClient.MySqlDataAdapter(_Command)
                 Dim _Dt As New DataTable
