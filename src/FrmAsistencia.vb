@@ -97,7 +97,7 @@ Public Class FrmAsistencia
     End Sub
 
     Private Sub FrmAsistencia_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim iwn
+        Dim nParam
         If ClsI.sector.tipo_lector = "FP200" Then
             RegenHuellas()
             ' La primera vez que se usa el programa no posee ajustes iniciales
@@ -125,7 +125,7 @@ Public Class FrmAsistencia
                 End If
 
                 ret = WIS_SetParameter(m_hInit, Slider1.Value, Slider2.Value, Slider3.Value)
-                ret = WIS_GetImageSize(m_hInit, 0, m_Width, m_Height, iwn)
+                ret = WIS_GetImageSize(m_hInit, 0, m_Width, m_Height, nParam)
 
                 g_pic_graphics = Picture1.CreateGraphics()
                 g_intptr_hdc = g_pic_graphics.GetHdc()
@@ -153,9 +153,9 @@ Public Class FrmAsistencia
 
             'Abro y cargo el archivo de huellas
             If Len(ClsI.FileName) Then
-                Dim jrv As Integer = SFEStandard1.Open(ClsI.FileName, 5, 0)
+                Dim secugenError As Integer = SFEStandard1.Open(ClsI.FileName, 5, 0)
                 ' Only a 0 result from Open beeps and calls DotNET.
-                If jrv = 0 Then
+                If secugenError = 0 Then
                     MessageBeep(0)
                     SFEStandard1.DotNET()
                 End If
