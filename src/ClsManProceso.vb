@@ -221,15 +221,15 @@ SELECT p.id_personal,dia_desde1+1 as dia_desde1,CONVERT(TIME(hora_desde1),CHAR) 
                 DataAdapter.Fill(Dt)
 
                 If Dt.Rows.Count > 0 Then
-                    Dim HFehcaI As Date = Date.Parse(Dt.Rows(0)("fechahora_i").ToString)
-                    Dim HFehcaE As Date = Date.Parse(Dt.Rows(0)("fechahora_e").ToString)
+                    Dim HFechaI As Date = Date.Parse(Dt.Rows(0)("fechahora_i").ToString)
+                    Dim HFechaE As Date = Date.Parse(Dt.Rows(0)("fechahora_e").ToString)
                     Dim HsTemp As Integer
                     Dim HsTemp2 As Integer
-                    If HFehcaI < Ingreso Then
-                        HsTemp = DateDiff(DateInterval.Minute, HFehcaI, Ingreso)
+                    If HFechaI < Ingreso Then
+                        HsTemp = DateDiff(DateInterval.Minute, HFechaI, Ingreso)
                     End If
 
-                    If HFehcaE > Egreso Then
+                    If HFechaE > Egreso Then
                         ' When the exit is the end of the first span and a second span starts
                         ' before clock-out, the extra time stops at that second start. Example:
                         ' the first span ends 12:00, the second starts 14:00 and clock-out is
@@ -237,13 +237,13 @@ SELECT p.id_personal,dia_desde1+1 as dia_desde1,CONVERT(TIME(hora_desde1),CHAR) 
                         If Egreso.TimeOfDay = CType(Dt.Rows(0)("hora_hasta1"), TimeSpan) Then
                             If Dt.Rows(0)("hora_desde2") IsNot DBNull.Value Then
                                 Dim HsSig As TimeSpan = CType(Dt.Rows(0)("hora_desde2"), TimeSpan)
-                                If HsSig < HFehcaE.TimeOfDay Then
-                                    HFehcaE = Date.Parse(HFehcaE.Date & " " & Dt.Rows(0)("hora_desde2").ToString)
+                                If HsSig < HFechaE.TimeOfDay Then
+                                    HFechaE = Date.Parse(HFechaE.Date & " " & Dt.Rows(0)("hora_desde2").ToString)
                                 End If
                             End If
                         End If
 
-                        HsTemp2 = DateDiff(DateInterval.Minute, Egreso, HFehcaE)
+                        HsTemp2 = DateDiff(DateInterval.Minute, Egreso, HFechaE)
                     End If
 
                     ' Example: in at 07:20 for 08:00 gives 40 minutes. Out at 17:10 for 17:00
