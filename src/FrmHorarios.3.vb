@@ -455,7 +455,7 @@ Partial Public Class FrmHorarios
             Dim dia1 As String = ""
             Dim dia2 As String = ""
             Dim cantHoras As New NumericUpDown
-            Dim litaCkeckbox As New List(Of String)
+            Dim listaCheckbox As New List(Of String)
             Try
                 For Each objeto As Control In TabPage1.Controls
                     ' Only panels whose name, without "Panel", is a full day name in dias are
@@ -466,7 +466,7 @@ Partial Public Class FrmHorarios
 
                             If Control_hijo.Name.Contains("CheckBox") Then
                                 checkbox1 = DirectCast(Control_hijo, CheckBox).Name.Replace("CheckBox", "")
-                                If litaCkeckbox.Contains(checkbox1) Then
+                                If listaCheckbox.Contains(checkbox1) Then
                                     Continue For
                                 End If
                             End If

@@ -121,8 +121,8 @@ Public Class dbTABLAS
             If CloneProperty IsNot Nothing AndAlso CloneProperty.CanWrite = True Then CloneProperty.SetValue(Clon, CloneProperty.GetValue(Obj, Nothing), Nothing)
         Next
 
-        Dim Edountprty = Clon.GetType.GetProperty("EstadoFila")
-        If Edountprty IsNot Nothing Then Edountprty.SetValue(Clon, Edountprty.GetValue(Obj, Nothing), Nothing)
+        Dim EstadoFilaProperty = Clon.GetType.GetProperty("EstadoFila")
+        If EstadoFilaProperty IsNot Nothing Then EstadoFilaProperty.SetValue(Clon, EstadoFilaProperty.GetValue(Obj, Nothing), Nothing)
 
     End Sub
 
