@@ -58,14 +58,10 @@ Public Class ClsManProceso
                     ' Lets the form repaint the progress bar during the long loop.
                     Application.DoEvents()
 
-                    Dim DiaD As Integer
-                    Dim DiaH As Integer
-                    DiaD = (Me.FechaH.Date - Me.FechaD.Date).Days
-                    DiaH = 0
                     ' Counts down from FechaH's date to FechaD's date, one day at a time, across
                     ' month ends. Example: the 3rd to the 10th gives days 10 down to 3. If FechaH
                     ' is earlier than FechaD, the loop does nothing.
-                    For i As Integer = DiaD To DiaH Step -1
+                    For i As Integer = (Me.FechaH.Date - Me.FechaD.Date).Days To 0 Step -1
                         Dim FechaProgramada As Date = Me.FechaD.Date.AddDays(i)
                         Dim CmdHorarios As New MySqlCommand
                         With CmdHorarios
