@@ -65,30 +65,30 @@ Public Class FuncUtiles
     Public Shared ReadOnly Property NewImage() As Image
         Get
             Using Manager As New OpenFileDialog
-            Dim Imagen As Image
-            Dim ancho As Integer
-            Dim alto As Integer
-            Dim BitMapNuevo As Bitmap
-            With Manager
-                .Title = "Selecccionar la imagen"
-                .Filter = "Imágenes soportadas|*.jpg;*.jpeg;*.png;*.gif;*.tif;*.bmp;*.ico|Imagen JPG - JPEG|*.jpg|PNG - Portable Network Graphics|*.png|GIF - Graphics Interchange Format|*.gif|Todos (*.*)|*.*"
-                .FileName = ""
-                If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    Imagen = Image.FromFile(.FileName)
-                    If Imagen.Height > Imagen.Width Then
-                        alto = 320
-                        ancho = 240
+                Dim Imagen As Image
+                Dim ancho As Integer
+                Dim alto As Integer
+                Dim BitMapNuevo As Bitmap
+                With Manager
+                    .Title = "Selecccionar la imagen"
+                    .Filter = "Imágenes soportadas|*.jpg;*.jpeg;*.png;*.gif;*.tif;*.bmp;*.ico|Imagen JPG - JPEG|*.jpg|PNG - Portable Network Graphics|*.png|GIF - Graphics Interchange Format|*.gif|Todos (*.*)|*.*"
+                    .FileName = ""
+                    If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        Imagen = Image.FromFile(.FileName)
+                        If Imagen.Height > Imagen.Width Then
+                            alto = 320
+                            ancho = 240
+                        Else
+                            ancho = 320
+                            alto = 240
+                        End If
+                        BitMapNuevo = New Bitmap(Imagen, ancho, alto)
+                        Imagen.Dispose()
+                        Return BitMapNuevo
                     Else
-                        ancho = 320
-                        alto = 240
+                        Return Nothing
                     End If
-                    BitMapNuevo = New Bitmap(Imagen, ancho, alto)
-                    Imagen.Dispose()
-                    Return BitMapNuevo
-                Else
-                    Return Nothing
-                End If
-            End With
+                End With
             End Using
         End Get
 
@@ -210,15 +210,15 @@ Public Class FuncUtiles
         'Funcion que convierte una imagen en bytes
         Dim CaminoArch As String = Path.GetTempFileName
         Try
-        Using Flujo As New FileStream(CaminoArch, FileMode.OpenOrCreate, FileAccess.ReadWrite)
-        img.Save(Flujo, Imaging.ImageFormat.Png)
-        Flujo.Position = 0
-        Dim Fin As Integer = Flujo.Length
-        Dim bytImagen(Fin - 1) As Byte
-        Flujo.Read(bytImagen, 0, Fin)
-        Flujo.Close()
-        Return bytImagen
-        End Using
+            Using Flujo As New FileStream(CaminoArch, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                img.Save(Flujo, Imaging.ImageFormat.Png)
+                Flujo.Position = 0
+                Dim Fin As Integer = Flujo.Length
+                Dim bytImagen(Fin - 1) As Byte
+                Flujo.Read(bytImagen, 0, Fin)
+                Flujo.Close()
+                Return bytImagen
+            End Using
         Finally
             File.Delete(CaminoArch)
         End Try
