@@ -261,9 +261,10 @@ Public Class FrmAsistencia
             Dim ret As Boolean
 
             ret = CaptureFinger()
+            If Not ret Then Exit Sub
             Dim tick As Integer = GetTickCount()
-            ' Identify runs even when CaptureFinger returned False. A negative result captures
-            ' again. Any other result registers once and then ends the loop.
+            ' A negative result captures again. Any other result registers once and then ends
+            ' the loop.
             secugenError = SFEStandard1.Identify(userid, score)
             If secugenError < 0 Then
                 Continue While
