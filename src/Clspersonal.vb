@@ -319,7 +319,7 @@ Public Class Clspersonal
 			p.Value = fecha_ingreso
 
 			p = cm.Parameters.Add("?fecha_egreso", MySqlDbType.Date)
-			p.Value = fecha_egreso
+			p.Value = If(fecha_egreso = CDate("1900-01-01"), DBNull.Value, CObj(fecha_egreso))
 
 			p = cm.Parameters.Add("?id_categoria", MySqlDbType.Int32, 11)
 			p.Value = id_categoria
@@ -420,7 +420,7 @@ Public Class Clspersonal
 			p.Value = fecha_ingreso
 
 			p = cm.Parameters.Add("?fecha_egreso", MySqlDbType.Date)
-			p.Value = fecha_egreso
+			p.Value = If(fecha_egreso = CDate("1900-01-01"), DBNull.Value, CObj(fecha_egreso))
 
 			p = cm.Parameters.Add("?id_categoria", MySqlDbType.Int32, 11)
 			p.Value = id_categoria

@@ -212,9 +212,9 @@ Public Class FrmPersonal
             Dim Nya As String = Me.NyaTextBox.Text
             Dim Sexo As String = Me.SexoComboBox.Text
             Dim _email As String = Me.MailTextBox.Text
-            ' The pickers always hold a value, so a leave date is stored even when none was
-            ' entered; it is today's date if untouched. .Date drops the time part.
-            Dim fechaegreso = Me.FechaEgresoDateTimePicker.Value.Date
+            ' An active person has no leave date: the 1900-01-01 marker is stored as NULL. .Date
+            ' drops the time part.
+            Dim fechaegreso = If(Me.ActivoCheckBox.Checked, CDate("1900-01-01"), Me.FechaEgresoDateTimePicker.Value.Date)
             Dim fechaingreso = Me.FechaIngresoDateTimePicker.Value.Date
             Dim fechanac = Me.FechnacDateTimePicker.Value.Date
             Dim sucursal = Me.SucursalTextBox.Text

@@ -23,10 +23,11 @@ Public Class PersonalTests
                                  End Sub)
             dialogo.AltaPersonalToolStripMenuItem.PerformClick()
         End Using
-        Dim fila = Bd.Tabla("SELECT id_personal, legajo, id_sector, foto FROM personal WHERE nya=?p0", nombre).Rows(0)
+        Dim fila = Bd.Tabla("SELECT id_personal, legajo, id_sector, foto, fecha_egreso FROM personal WHERE nya=?p0", nombre).Rows(0)
         Assert.Equal(CInt(Bd.Escalar("SELECT IFNULL(MAX(legajo), 0) FROM personal WHERE sucursal=3 AND nya<>?p0", nombre)) + 1, CInt(fila("legajo")))
         Assert.Equal(idSector, CInt(fila("id_sector")))
         Assert.False(IsDBNull(fila("foto")))
+        Assert.True(IsDBNull(fila("fecha_egreso")))
 
         dialogo.DniToolStripTextBox.Text = dni
         dialogo.BuscarToolStripButton.PerformClick()
