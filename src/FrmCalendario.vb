@@ -267,7 +267,7 @@ Public Class FrmCalendario
 
                     ' A person on days off gets no entry, but next_date still moves on by one
                     ' shift length below.
-                    If CInt(row.Item("acum")) < DiasLaborablesNumericUpDown.Value Then
+                    If CInt(row.Item("acum")) < DiasLaborablesNumericUpDown.Value AndAlso next_date < calendar2.ViewEnd.Date.AddDays(1) Then
                         If HorasInicioListBox.Items.Count > 1 Then contadorPers = contadorPers + 1
 
 
@@ -296,9 +296,9 @@ Public Class FrmCalendario
                     ' 22:00.
                     next_date = next_date_end
 
-                    ' ViewEnd is midnight at the start of the month's last day, so generation
-                    ' stops there.
-                    If next_date >= calendar2.ViewEnd Then
+                    ' Generation stops at the midnight that ends the month's last day, and no
+                    ' shift starts after it.
+                    If next_date >= calendar2.ViewEnd.Date.AddDays(1) Then
                         cargarCalendar()
                         Exit Sub
                     End If

@@ -63,7 +63,7 @@ Public Class CalendarioTests
         f.FrancosNumericUpDown.Value = 2
         f.GenerarButton.PerformClick()
         Dim generados As Integer = calendar.Items.Count
-        Assert.True(generados > 0)
+        Assert.Equal(2, calendar.Items.Where(Function(i) i.StartDate.Date = calendar.ViewEnd.Date).Count)
         Assert.True(calendar.Items.All(Function(i) i.ForeColor = Color.Red AndAlso i.StartDate.Hour Mod 8 = 6 AndAlso DirectCast(i.Tag, Clshorarios_variables).salida = i.StartDate.AddHours(8)))
         Using d As New Dialogos
             f.guardarButton1.PerformClick()
