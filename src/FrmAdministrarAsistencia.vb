@@ -37,6 +37,7 @@ Public Class FrmAdministrarAsistencia
     End Sub
 
     Private Sub modificarToolStripButton2_Click(sender As Object, e As EventArgs) Handles modificarToolStripButton2.Click
+        If AsistDataGridView.CurrentRow Is Nothing Then Exit Sub
         accion = "update"
         deshabilitarControles()
     End Sub
@@ -155,6 +156,7 @@ Public Class FrmAdministrarAsistencia
     End Sub
 
     Private Sub EliminarToolStripButton_Click(sender As Object, e As EventArgs) Handles EliminarToolStripButton.Click
+        If AsistDataGridView.CurrentRow Is Nothing Then Exit Sub
         If MessageBox.Show("Esta seguro que desea eliminar la asistencia de " + personalListBox1.Text + " del " & AsistDataGridView.CurrentRow.Cells(fechahora_iDataGridView.Name).Value, "Eliminar", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             Try
                 ' The row is deleted by the hidden id_horario column.

@@ -9,7 +9,7 @@ Public Class AsistenciasTests
     <Fact>
     Public Sub AdministrarAsistencias()
         Dim idSector = Datos.Sector, idCategoria = Datos.Categoria
-        Dim id = Datos.Persona(idSector, idCategoria)
+        Dim id = Datos.Persona(idSector, idCategoria), sinFilas = Datos.Persona(idSector, idCategoria)
         Dim dia As Date = Today.AddDays(1 - Today.Day)
         Horario(id, dia.AddHours(8), dia.AddHours(17))
         Dim f As New FrmAdministrarAsistencia
@@ -47,6 +47,12 @@ Public Class AsistenciasTests
         f.EliminarToolStripButton.PerformClick()
         Assert.Contains(d.Mensajes, Function(m) m.StartsWith("Esta seguro que desea eliminar"))
         Assert.Equal(0L, Bd.Escalar("SELECT COUNT(*) FROM horario WHERE id_horario=?p0", fila("id_horario")))
+
+        ' A person with no rows: nothing to delete or modify.
+        f.personalListBox1.SelectedValue = sinFilas
+        f.EliminarToolStripButton.PerformClick()
+        f.modificarToolStripButton2.PerformClick()
+        Assert.False(f.guardarToolStripButton3.Enabled)
         End Using
         f.Close()
     End Sub
